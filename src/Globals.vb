@@ -76,6 +76,14 @@ Module Globals
         PROFILE = 23
     End Enum
 
+    Public Enum OSDtype
+        OSDvolume = 0
+        OSDlist = 1
+        OSDexpired = 2
+        OSDerror = 3
+        OSDmessage = 4
+    End Enum
+
     Public Enum connStates
         OFFLINE = 0
         PHONE

@@ -64,7 +64,7 @@ Partial Public Class Norraria
     ''' An upper bound of 13 gives 14 slots, indices 0 to 13. The present and future arrays share
     ''' this size.
     ''' </summary>
-    Dim presentChannel(13) As String
+    Friend presentChannel(13) As String
     Dim futureChannel(13) As String
 
     Dim bannerActive As Boolean = True
@@ -82,9 +82,8 @@ Partial Public Class Norraria
     Dim wmpSwitchDone As Boolean = True
 
     Dim bgBufferDone As Boolean = False
-    Dim acPresent, acNew As AllChanList
 
-    Dim allChanListParsed As Boolean = False
+    Friend allChanListParsed As Boolean = False
 
     Dim frZeroCounter As Integer = 0, waitingCounter As Integer = 0
     Dim OSD2AnimationCount As Integer = 0

@@ -122,10 +122,10 @@ Partial Public Class Norraria
 			Else
 				Select Case m_nConnState
 
-					Case ConnState.connGPRSAttached, ConnState.connIsAvailable
+					Case connStates.PHONE, connStates.ONLINE
 						connectChannel(pid, bg)
 
-					Case ConnState.connOffline
+					Case connStates.OFFLINE
 						Me.setOSD(3, "Currently offline, cannot connect")
 
 					' Any other connection state is ignored without a message.
@@ -155,14 +155,14 @@ Partial Public Class Norraria
 
             Dim nChannel As Integer = GetChannelIndex(cid, m_aChannels)
             Me.futureChannel = copyChan(CType(m_aChannels.Item(nChannel), String()))
-            Dim pid As String = Me.futureChannel(ChannelProp.channelURL)
+            Dim pid As String = Me.futureChannel(chanField.URL)
 
             ' For a foreground launch the channel becomes the present one at once, and the empty
             ' URL left in futureChannel marks that no background switch is pending. autoOSDview
             ' and the dots animation both test for that empty URL.
             If bg = False Then
                 Me.presentChannel = copyChan(Me.futureChannel)
-                Me.futureChannel(ChannelProp.channelURL) = ""
+                Me.futureChannel(chanField.URL) = ""
             End If
 
             If Me.pnlBanner.Visible = False Then
@@ -179,7 +179,7 @@ Partial Public Class Norraria
                         Me.stopped = False
                         Me.buffering = False
 
-                        aServerRequest(serverRequest.reqInfo, cid)
+                        aServerRequest(reqType.CHANSTART, cid)
 
                         ' The waiting counter is reset before the timeout timer is started, so
                         ' every attempt gets its full timeout.
@@ -198,7 +198,7 @@ Partial Public Class Norraria
 
                         openSysMenu()
 
-                        Me.setOSD(OSDtype.OSDmessage, "Connecting " + Me.futureChannel(ChannelProp.channelName))
+                        Me.setOSD(OSDtype.OSDmessage, "Connecting " + Me.futureChannel(chanField.NAME))
                     Catch ex As COMException
                         Me.setOSD(OSDtype.OSDmessage, "Play failed")
                     Catch ex As DirectoryNotFoundException
@@ -222,7 +222,7 @@ Partial Public Class Norraria
 
         ' True only when the ID matches the present channel and the current player reports
         ' Playing. A matching channel that is buffering or stopped returns False.
-        If cid = Me.presentChannel(ChannelProp.channelID) And CurrentAxWMP.playState.Equals(WMPLib.WMPPlayState.wmppsPlaying) = True Then
+        If cid = Me.presentChannel(chanField.ID) And CurrentAxWMP.playState.Equals(WMPLib.WMPPlayState.wmppsPlaying) = True Then
             Return True
         Else
             Return False
@@ -265,7 +265,7 @@ Partial Public Class Norraria
                     Me.OSD1.Visible = True
 
                     Me.OSD2.BackColor = Color.Black
-                    Me.OSD2.Text = CStr(GetChannelinfo(CurrentChannel, ChannelProp.channelName, m_aChannels))
+                    Me.OSD2.Text = CStr(GetChannelinfo(CurrentChannel, chanField.NAME, m_aChannels))
                     Me.OSD2.Visible = True
                     Me.OSD2.BringToFront()
 
@@ -358,8 +358,8 @@ Partial Public Class Norraria
                     ' An empty future URL means playback is in the foreground, so the status is
                     ' read from the current player; otherwise a background switch is pending and
                     ' the other player's state decides.
-                    If Me.futureChannel(ChannelProp.channelURL) = "" Then
-                        Me.OSD1.Text = presentChannel(ChannelProp.channelName)
+                    If Me.futureChannel(chanField.URL) = "" Then
+                        Me.OSD1.Text = presentChannel(chanField.NAME)
 
                         Select Case CurrentAxWMP.playState
                             ' 3 is wmppsPlaying in the WMPLib play state enumeration.
@@ -379,9 +379,9 @@ Partial Public Class Norraria
                                     ' without it the player is still waiting for the stream.
                                     If Not CurrentAxWMP.status.IndexOf("%") = -1 Then
                                         buffering = True
-                                        sMessage = "Buffering " + presentChannel(ChannelProp.channelName)
+                                        sMessage = "Buffering " + presentChannel(chanField.NAME)
                                     Else
-                                        sMessage = "Waiting for " + presentChannel(ChannelProp.channelName)
+                                        sMessage = "Waiting for " + presentChannel(chanField.NAME)
                                     End If
                                 End If
                                 Me.tmrOSD2Animation.Enabled = True
@@ -397,9 +397,9 @@ Partial Public Class Norraria
                                 Me.tmrOSD2Animation.Enabled = False
                             Case Else
                                 If Not CurrentAxWMP.status.IndexOf("%") = -1 Then
-                                    sMessage = "Buffering " + futureChannel(ChannelProp.channelName)
+                                    sMessage = "Buffering " + futureChannel(chanField.NAME)
                                 Else
-                                    sMessage = "Waiting for " + futureChannel(ChannelProp.channelName)
+                                    sMessage = "Waiting for " + futureChannel(chanField.NAME)
                                 End If
                                 Me.tmrOSD2Animation.Enabled = True
                         End Select
@@ -428,7 +428,7 @@ Partial Public Class Norraria
                 End If
 
             Else
-                Me.OSD1.Text = presentChannel(ChannelProp.channelName)
+                Me.OSD1.Text = presentChannel(chanField.NAME)
 
                 Me.tmrOSD2Animation.Enabled = False
                 Me.setOSD(OSDtype.OSDmessage, "Stop")
@@ -485,7 +485,7 @@ Partial Public Class Norraria
 
         ' Once the foreground stream plays and no switch is pending, the overlay is hidden and the
         ' connect timeout is cancelled.
-        If Me.futureChannel(ChannelProp.channelURL) = "" And Me.CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsPlaying Then
+        If Me.futureChannel(chanField.URL) = "" And Me.CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsPlaying Then
             Me.OSD2.Visible = False
             Me.tmrOSD2Animation.Enabled = False
             Me.tmrTimeout.Enabled = False
@@ -536,7 +536,7 @@ Partial Public Class Norraria
         closeMenu()
 
         If m_aChannels.Count > 0 Then
-            channelID = presentChannel(ChannelProp.channelID)
+            channelID = presentChannel(chanField.ID)
             If isFavorite(channelID) = True Then
                 removeFromFavorites(channelID, 0)
                 Me.PBAddRemoveFav.Image = ilButtons.Images(13)
@@ -658,13 +658,13 @@ Partial Public Class Norraria
         If Me.stopped = True Then
             ' Image 7 is shown while playing and image 8 while stopped, matching openMenu.
             Me.PBDummyPlayStop.Image = ilButtons.Images(7)
-            Launch_Channel(Me.futureChannel(ChannelProp.channelID), False)
+            Launch_Channel(Me.futureChannel(chanField.ID), False)
         Else
             ' Stopping also tells the server to drop the queued channel and stops the timeout and
             ' animation timers, so no late "Connecting" or timeout message appears.
             CurrentAxWMP.Ctlcontrols.stop()
             Me.PBDummyPlayStop.Image = ilButtons.Images(8)
-            aServerRequest(serverRequest.reqRemoveQueue, presentChannel(ChannelProp.channelID))
+            aServerRequest(reqType.CHANSTOP, presentChannel(chanField.ID))
             '' cancel framerate check, etc....
             tmrFramerate.Enabled = False
             Me.tmrOSD2Animation.Enabled = False
@@ -758,13 +758,13 @@ Partial Public Class Norraria
 
     Public Sub setIndex(ByVal list As Collection)
 
-        Dim pid As String = presentChannel(ChannelProp.channelID)
+        Dim pid As String = presentChannel(chanField.ID)
         Dim i As Integer = 1
         Dim found As Boolean = False
 
         ' If the present channel is not in the new list, the first entry is started in the
         ' background.
-        Me.CurrentChannel = GetChannelIndex(presentChannel(ChannelProp.channelID), list)
+        Me.CurrentChannel = GetChannelIndex(presentChannel(chanField.ID), list)
 
         If Me.CurrentChannel = 0 Then
             Me.CurrentChannel = 1
@@ -814,7 +814,7 @@ Partial Public Class Norraria
                 Me.pnlMenu.BringToFront()
             End If
 
-            If isFavorite(presentChannel(ChannelProp.channelID)) Then
+            If isFavorite(presentChannel(chanField.ID)) Then
                 Me.PBFAddRemoveFav.Image = ilButtons.Images(14)
             Else
                 Me.PBFAddRemoveFav.Image = ilButtons.Images(13)
@@ -956,7 +956,7 @@ Partial Public Class Norraria
 
         ' The future channel still holds the name after a foreground launch, since only its URL is
         ' cleared. Otherwise the first entry of the 1-based full list is shown.
-        If Me.futureChannel(ChannelProp.channelName) <> Nothing Then
+        If Me.futureChannel(chanField.NAME) <> Nothing Then
             form10.Channel = Me.futureChannel
             form10.Show()
         ElseIf m_aAllChannels.Count > 0 Then
@@ -975,7 +975,7 @@ Partial Public Class Norraria
         placeSelection()
 
         If m_aChannels.Count > 0 Then
-            channelID = presentChannel(ChannelProp.channelID)
+            channelID = presentChannel(chanField.ID)
             If isFavorite(channelID) = True Then
                 removeFromFavorites(channelID, 0)
                 Me.PBFAddRemoveFav.Image = ilButtons.Images(13)

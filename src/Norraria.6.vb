@@ -83,9 +83,9 @@ Partial Public Class Norraria
                     Next
 
                     strFav = m_aFavList.Item(favStart + cont)
-                    favButtonsTB.Item(cont).Text = strFav(1)
-                    favButtonsTB.Item(cont).Visible = True
-                    favButtonsTB.Item(cont).BringToFront()
+                    favButtonsTB(cont).Text = strFav(1)
+                    favButtonsTB(cont).Visible = True
+                    favButtonsTB(cont).BringToFront()
 
                 Else
 
@@ -104,7 +104,7 @@ Partial Public Class Norraria
 
                     Next
 
-                    favButtonsTB.Item(cont).Visible = False
+                    favButtonsTB(cont).Visible = False
                     PBFavRight.Enabled = False
                 End If
                 cont += 1
@@ -204,21 +204,21 @@ Partial Public Class Norraria
         If mode Then
             For cont = 0 To 3
                 If cont <> selFavIndex Then
-                    favbuttonspb.Item(cont).Image = ilFavBG.Images(0)
-                    favButtonsTB.Item(cont).BackColor = Color.White
-                    favButtonsTB.Item(cont).ForeColor = Color.Black
+                    favbuttonspb(cont).Image = ilFavBG.Images(0)
+                    favButtonsTB(cont).BackColor = Color.White
+                    favButtonsTB(cont).ForeColor = Color.Black
                 Else
-                    favbuttonspb.Item(selFavIndex).Image = ilFavBG.Images(1)
-                    favButtonsTB.Item(cont).ForeColor = Color.White
-                    favButtonsTB.Item(cont).BackColor = Color.FromArgb(237, 165, 20)
+                    favbuttonspb(selFavIndex).Image = ilFavBG.Images(1)
+                    favButtonsTB(cont).ForeColor = Color.White
+                    favButtonsTB(cont).BackColor = Color.FromArgb(237, 165, 20)
                 End If
             Next
 
         Else
             For cont = 0 To 3
-                favbuttonspb.Item(cont).Image = ilFavBG.Images(0)
-                favButtonsTB.Item(cont).BackColor = Color.White
-                favButtonsTB.Item(cont).ForeColor = Color.Black
+                favbuttonspb(cont).Image = ilFavBG.Images(0)
+                favButtonsTB(cont).BackColor = Color.White
+                favButtonsTB(cont).ForeColor = Color.Black
             Next
         End If
 

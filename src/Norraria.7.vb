@@ -11,7 +11,6 @@ Partial Public Class Norraria
 
     Dim stopped As Boolean                  'Flag to activate the PlayStop button
     Friend CurrentAxWMP As AxWMPLib.AxWindowsMediaPlayer    'Current WMP which is playing
-    Public waitingCounter As Integer 'counter to check possible playing problems
     Dim connectionsCount As Integer
 
     Private Sub showLoginForm()

@@ -26,6 +26,8 @@ Partial Class Starter
         Me.lblVersion = New System.Windows.Forms.Label
         Me.Loading3 = New System.Windows.Forms.Label
         Me.PBLogoLow = New System.Windows.Forms.PictureBox
+        Me.PBLogo = New System.Windows.Forms.PictureBox()
+        Me.ImageList3 = New System.Windows.Forms.ImageList()
         Me.SuspendLayout()
         '
         'PBLogoHi
@@ -38,6 +40,14 @@ Partial Class Starter
         Me.PBLogoHi.Size = New System.Drawing.Size(228, 113)
         Me.PBLogoHi.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.PBLogoHi.Visible = False
+        '
+        'PBLogo
+        '
+        Me.PBLogo.Location = New System.Drawing.Point(6, 57)
+        Me.PBLogo.Name = "PBLogo"
+        Me.PBLogo.Size = New System.Drawing.Size(228, 73)
+        Me.PBLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PBLogo.Visible = False
         '
         'Loading
         '
@@ -60,24 +70,30 @@ Partial Class Starter
         Me.Loading2.Size = New System.Drawing.Size(240, 18)
         Me.Loading2.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
+        'ImageList3
+        '
+        Me.ImageList3.ImageSize = New System.Drawing.Size(228, 73)
+        Me.ImageList3.Images.Clear()
+        Me.ImageList3.Images.Add(CType(resources.GetObject("resource"), System.Drawing.Image))
+        '
         'lblVersion
         '
         Me.lblVersion.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblVersion.BackColor = System.Drawing.Color.Black
+        Me.lblVersion.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.lblVersion.ForeColor = System.Drawing.Color.FromArgb(CType(CType(237, Byte), Integer), CType(CType(165, Byte), Integer), CType(CType(20, Byte), Integer))
         Me.lblVersion.Location = New System.Drawing.Point(0, 0)
         Me.lblVersion.Name = "lblVersion"
         Me.lblVersion.Size = New System.Drawing.Size(240, 18)
         Me.lblVersion.Text = "version "
         Me.lblVersion.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.lblVersion.Visible = False
         '
         'Loading3
         '
         Me.Loading3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Loading3.BackColor = System.Drawing.Color.Black
         Me.Loading3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(237, Byte), Integer), CType(CType(165, Byte), Integer), CType(CType(20, Byte), Integer))
-        Me.Loading3.Location = New System.Drawing.Point(0, 255)
+        Me.Loading3.Location = New System.Drawing.Point(0, 237)
         Me.Loading3.Name = "Loading3"
         Me.Loading3.Size = New System.Drawing.Size(240, 18)
         Me.Loading3.Text = "Bye, Bye..."
@@ -105,6 +121,7 @@ Partial Class Starter
         Me.ControlBox = False
         Me.Controls.Add(Me.PBLogoLow)
         Me.Controls.Add(Me.PBLogoHi)
+        Me.Controls.Add(Me.PBLogo)
         Me.Controls.Add(Me.lblVersion)
         Me.Controls.Add(Me.Loading)
         Me.Controls.Add(Me.Loading2)
@@ -121,4 +138,6 @@ Partial Class Starter
     Friend WithEvents lblVersion As System.Windows.Forms.Label
     Friend WithEvents Loading3 As System.Windows.Forms.Label
     Friend WithEvents PBLogoLow As System.Windows.Forms.PictureBox
+    Friend WithEvents PBLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList3 As System.Windows.Forms.ImageList
 End Class
