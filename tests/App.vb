@@ -1,0 +1,85 @@
+' Starts the program's main window on the test thread as Sub Main does, and drives it the way a
+' user does: key presses, taps on controls and the ticks of its timers.
+Imports System.Reflection
+
+Module App
+    Private shown As Boolean = False
+
+    ' The program's own default instance, the one that Globals reaches as Norraria.
+    Public ReadOnly Property Main() As Global.Norraria.Norraria
+        Get
+            Return Global.Norraria.My.MyProject.Forms.Norraria
+        End Get
+    End Property
+
+    ' Shows the main window once: the splash, the connectivity check and the login form.
+    Public Function Started() As Global.Norraria.Norraria
+        If Not shown Then
+            shown = True
+            ' A phone that has not run the program yet: nothing stored.
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(Globals.m_strRegSoftware, False)
+            Globals.initFromRegistry()
+            Main.Show()
+            Pump(500)
+        End If
+        Return Main
+    End Function
+
+    ' Lets the message loop run for the given time.
+    Public Sub Pump(ByVal milliseconds As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ' Lets the message loop run until the condition holds, at most the given time.
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal milliseconds As Integer = 10000) As Boolean
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        While Date.Now < until
+            Application.DoEvents()
+            If condition() Then Return True
+            Threading.Thread.Sleep(10)
+        End While
+        Return condition()
+    End Function
+
+    Private Function protectedCall(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim t As Type = target.GetType()
+        While t IsNot Nothing
+            Dim m As MethodInfo = t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+            If m IsNot Nothing Then Return m.Invoke(target, args)
+            t = t.BaseType
+        End While
+        Throw New MissingMethodException(target.GetType().Name, name)
+    End Function
+
+    ' A key pressed on a window, as its key handling receives it.
+    Public Sub Press(ByVal window As Form, ByVal key As Keys)
+        protectedCall(window, "OnKeyDown", New KeyEventArgs(key))
+        Application.DoEvents()
+    End Sub
+
+    ' A tap on a control.
+    Public Sub Tap(ByVal control As Control)
+        protectedCall(control, "OnClick", EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+    ' One tick of a timer.
+    Public Sub Tick(ByVal timer As Timer)
+        protectedCall(timer, "OnTick", EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
+
+    ' A private field of a window, read as the window holds it.
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target)
+    End Function
+
+    ' What the server replacement has logged so far.
+    Public Function ServerLog() As String
+        Return IO.File.ReadAllText(Environment.GetEnvironmentVariable("NORRARIA_SERVER_LOG"))
+    End Function
+End Module
