@@ -16,9 +16,9 @@ Module App
     Public Function Started() As Global.Norraria.Norraria
         If Not shown Then
             shown = True
-            ' A phone that has not run the program yet: nothing stored.
+            ' A phone whose last channel was the first of the list, and nothing else stored.
             Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(Globals.m_strRegSoftware, False)
-            Globals.initFromRegistry()
+            Microsoft.Win32.Registry.LocalMachine.CreateSubKey(Globals.m_strRegSoftware).SetValue("LastChanID", "1")
             Main.Show()
             Pump(500)
         End If
@@ -72,6 +72,21 @@ Module App
         protectedCall(timer, "OnTick", EventArgs.Empty)
         Application.DoEvents()
     End Sub
+
+    ' The newest open window of a kind.
+    Public Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    ' A value the program stored in the registry.
+    Public Function Stored(ByVal name As String) As Object
+        Return Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Globals.m_strRegSoftware).GetValue(name)
+    End Function
+
+    ' Calls a private method of a window.
+    Public Function Invoke(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return protectedCall(target, name, args)
+    End Function
 
     ' A private field of a window, read as the window holds it.
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
