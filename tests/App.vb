@@ -67,11 +67,26 @@ Module App
         Application.DoEvents()
     End Sub
 
-    ' One tick of a timer.
-    Public Sub Tick(ByVal timer As Timer)
+    ' One tick of a timer; without pump, nothing else waiting in the message loop runs.
+    Public Sub Tick(ByVal timer As Timer, Optional ByVal pump As Boolean = True)
         protectedCall(timer, "OnTick", EventArgs.Empty)
-        Application.DoEvents()
+        If pump Then Application.DoEvents()
     End Sub
+
+    ' Moves through the channel list with Right until the given channel is selected, then lets the
+    ' play timer launch it.
+    Public Sub TuneTo(ByVal w As Global.Norraria.Norraria, ByVal name As String, Optional ByVal pump As Boolean = True)
+        For i As Integer = 1 To Globals.m_aChannels.Count
+            If Globals.GetChannelinfo(w.CurrentChannel, Globals.chanField.NAME, Globals.m_aChannels) = name Then Exit For
+            Press(w, Keys.Right)
+        Next
+        Tick(w.tmrMessage)
+        Tick(w.tmrPlay, pump)
+    End Sub
+
+    Public Function Playing(ByVal w As Global.Norraria.Norraria, ByVal name As String) As Boolean
+        Return WaitFor(Function() w.presentChannel(1) = name And w.CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsPlaying)
+    End Function
 
     ' The newest open window of a kind.
     Public Function Opened(Of T As Form)() As T

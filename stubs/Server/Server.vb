@@ -23,6 +23,7 @@ Module Server
     Private ReadOnly geo As New List(Of String())
     Private ReadOnly counts As New Dictionary(Of String, Integer)
     Private ReadOnly random As New Random()
+    Private ReadOnly gate As New Object()
 
     Sub Main(ByVal args() As String)
         Dim port As String = If(args.Length > 0, args(0), "8642")
@@ -34,23 +35,33 @@ Module Server
         log("listening on port " & port & ", outbox " & outboxPath)
         While True
             Dim context As HttpListenerContext = listener.GetContext()
-            Dim status As Integer = 200
-            Dim body() As Byte
-            Try
-                body = answer(context.Request, status)
-            Catch ex As Exception
-                status = 500
-                body = Encoding.UTF8.GetBytes(ex.Message)
-            End Try
-            log(status & " " & context.Request.Url.ToString())
-            Try
-                context.Response.StatusCode = status
-                context.Response.ContentLength64 = body.Length
-                context.Response.OutputStream.Write(body, 0, body.Length)
-                context.Response.Close()
-            Catch ex As Exception
-            End Try
+            Threading.ThreadPool.QueueUserWorkItem(Sub() serve(context))
         End While
+    End Sub
+
+    ' Answers one request; a stream whose frame rate is "hang" keeps its caller waiting a minute.
+    Private Sub serve(ByVal context As HttpListenerContext)
+        Dim status As Integer = 200
+        Dim body() As Byte
+        If context.Request.Url.Host = "streams.mobiletv.example" And frameRates.ContainsKey(context.Request.Url.AbsolutePath.Trim("/"c)) AndAlso frameRates(context.Request.Url.AbsolutePath.Trim("/"c)) = "hang" Then
+            Threading.Thread.Sleep(60000)
+        End If
+        Try
+            SyncLock gate
+                body = answer(context.Request, status)
+            End SyncLock
+        Catch ex As Exception
+            status = 500
+            body = Encoding.UTF8.GetBytes(ex.Message)
+        End Try
+        log(status & " " & context.Request.Url.ToString())
+        Try
+            context.Response.StatusCode = status
+            context.Response.ContentLength64 = body.Length
+            context.Response.OutputStream.Write(body, 0, body.Length)
+            context.Response.Close()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub log(ByVal text As String)
@@ -128,7 +139,7 @@ Module Server
                     text = "var sGeobytesInternet="""";var sGeobytesTimezone="""";"
                 End If
             Case Else
-                If url.Host.ToLower() = "streams.mobiletv.example" And frameRates.ContainsKey(url.AbsolutePath.Trim("/"c)) Then
+                If url.Host.ToLower() = "streams.mobiletv.example" And frameRates.ContainsKey(url.AbsolutePath.Trim("/"c)) AndAlso frameRates(url.AbsolutePath.Trim("/"c)) <> "hang" Then
                     text = "frameRate=" & frameRates(url.AbsolutePath.Trim("/"c))
                 ElseIf url.Host.ToLower() = "streams.mobiletv.example" Then
                     status = 404
