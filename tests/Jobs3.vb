@@ -163,6 +163,7 @@ Partial Public Class Jobs
         Assert.IsTrue(WaitFor(Function() ServerLog().Contains("ac=ppos&t=Great show&cid=4&")))
 
         Dim small As Integer = info.pnlShowComments.Height
+        Press(info, Keys.Up)
         Press(info, Keys.Enter)
         Assert.Greater(info.pnlShowComments.Height, small)
         Press(info, Keys.Enter)
