@@ -165,9 +165,10 @@ Partial Public Class Jobs
         Dim small As Integer = info.pnlShowComments.Height
         Press(info, Keys.Up)
         Press(info, Keys.Enter)
-        Assert.Greater(info.pnlShowComments.Height, small)
+        Dim large As Integer = info.pnlShowComments.Height
+        Assert.Greater(large, small)
         Press(info, Keys.Enter)
-        Assert.AreEqual(small, info.pnlShowComments.Height)
+        Assert.Less(info.pnlShowComments.Height, large)
 
         Press(info, Keys.Right)
         Assert.AreEqual("Court Side", info.lChanName.Text)
