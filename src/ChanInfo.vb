@@ -384,7 +384,7 @@ Public Class ChanInfo
             ' offline page.
             Case 2
                 tbUserComment.Text = "User comments"
-                If Browser.Url.Equals("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(0) & "&sid=" & m_strSid) Then
+                If Browser.Url IsNot Nothing AndAlso Browser.Url.Equals("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(0) & "&sid=" & m_strSid) Then
                     ' This is in case one does Comment after comment. This way, it wont matter we ar in the same URL
                     Browser.Refresh()
                 Else
