@@ -1212,7 +1212,7 @@ Module Globals
             If rk Is Nothing Then
                 rk = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(m_strRegSoftware)
             End If
-            rk.SetValue(name, value, RegistryValueKind.String)
+            rk.SetValue(name, value.ToString(), RegistryValueKind.String)
         Catch ex As Exception
         Finally
             ' Close the key when we are done with it

@@ -141,7 +141,7 @@ Partial Public Class Jobs
         Tap(list.PBBack)
     End Sub
 
-    <Test, Order(15)>
+    <Test, Order(16)>
     Public Sub J15_ChannelInfoCommentsAndNavigation()
         Dim w = Started()
         Tap(w.PBChanInfo)
