@@ -117,3 +117,38 @@ Partial Public Class Jobs
         bye.Dispose()
     End Sub
 End Class
+
+Partial Public Class Jobs
+
+    <Test, Order(20)>
+    Public Sub J20_NextStartAfterAnUpdate()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Globals.m_strRegSoftware, True)
+        key.SetValue("NeedUpdate", "2")
+        key.SetValue("Version", "0.20")
+        Dim volatile As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Volatile")
+        Dim old As String = IO.Path.Combine(volatile, "yesterday")
+        Dim today As String = IO.Path.Combine(volatile, "today")
+        IO.Directory.CreateDirectory(old)
+        IO.Directory.CreateDirectory(today)
+        IO.Directory.SetLastWriteTime(old, Date.Now.AddDays(-1))
+
+        Dim w = Main
+        Dim splash As Global.Norraria.Starter = Field(w, "starterform")
+        Assert.AreEqual("Updated to version 0.20!", splash.lblVersion.Text)
+        Assert.AreEqual("0", Stored("NeedUpdate"))
+        w.Show()
+        Pump(500)
+        Assert.IsFalse(IO.Directory.Exists(old))
+        Assert.IsTrue(IO.Directory.Exists(today))
+        Dim logins = ServerLog().Split(ControlChars.Lf).Where(Function(l) l.Contains("ac=lin&")).ToList()
+        StringAssert.Contains("&gc=ES&gtz=", logins.Last())
+    End Sub
+
+    <Test, Order(21)>
+    Public Sub J03_TheNextStartLogsInWithTheStoredUser()
+        Dim w = Main
+        Assert.IsFalse(w.pnlLoginRegister.Visible)
+        StringAssert.Contains("ac=lin&u=demo&p=" & Globals.getMd5Hash("demo") & "&", ServerLog().Split(ControlChars.Lf).Last(Function(l) l.Contains("ac=lin&")))
+        Assert.AreEqual(11, Globals.m_aAllChannels.Count)
+    End Sub
+End Class
