@@ -42,6 +42,15 @@ Partial Public Class Jobs
         Tap(w.bRConfirmNo)
         Assert.IsTrue(w.bRRegister.Enabled)
 
+        ' An e-mail that another user has is refused by the server.
+        w.tbRMail.Text = "maria@mobiletv.example"
+        Tap(w.bRRegister)
+        Tap(w.bRConfirmYes)
+        StringAssert.StartsWith("This e-mail is already in our database", w.tbErrorMessage.Text)
+        Assert.AreEqual("", w.tbRMail.Text)
+        Tap(w.bErrorOK)
+        Tap(w.bRCancel)
+
         ' Only digits reach the birth date boxes.
         w.tbRDOBYear.Text = "19a"
         Assert.AreEqual("1990", w.tbRDOBYear.Text)
