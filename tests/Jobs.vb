@@ -38,6 +38,20 @@ Partial Public Class Jobs
         Assert.IsTrue(other.IsDisposed)
     End Sub
 
+    ' Fills the sign-up form with valid values for the user newviewer.
+    Private Sub fillSignUp(ByVal w As Global.Norraria.Norraria, ByVal mail As String)
+        w.tbRUser.Text = "newviewer"
+        w.tbRMail.Text = mail
+        w.tbRPass.Text = "secret"
+        w.tbRPassConfirm.Text = "secret"
+        w.cbCountry.SelectedItem = "Spain"
+        w.tbRDOBYear.Text = "1980"
+        w.tbRDOBMonth.Text = "5"
+        w.tbRDOBDay.Text = "17"
+        w.RadioButtonSex1.Checked = True
+        w.cbTerms.Checked = True
+    End Sub
+
     <Test, Order(3)>
     Public Sub J04_SignUpChecksEachFieldThenRegisters()
         Dim w = Started()
@@ -47,16 +61,8 @@ Partial Public Class Jobs
         StringAssert.StartsWith("Username is missing.", w.tbErrorMessage.Text)
         Tap(w.bErrorOK)
 
-        w.tbRUser.Text = "newviewer"
-        w.tbRMail.Text = "newviewer@mobiletv.example"
-        w.tbRPass.Text = "secret"
-        w.tbRPassConfirm.Text = "secret"
-        w.cbCountry.SelectedItem = "Spain"
-        w.tbRDOBYear.Text = "1980"
-        w.tbRDOBMonth.Text = "5"
-        w.tbRDOBDay.Text = "17"
+        fillSignUp(w, "newviewer@mobiletv.example")
         w.RadioButtonSex2.Checked = True
-        w.cbTerms.Checked = True
         Tap(w.bRRegister)
         Assert.IsTrue(w.pnlRConfirm.Visible)
         StringAssert.Contains("User: newviewer", w.tbRConfirm.Text)
@@ -67,16 +73,7 @@ Partial Public Class Jobs
 
         ' The same user name again is refused by the server, with its message.
         Tap(w.bRegister)
-        w.tbRUser.Text = "newviewer"
-        w.tbRMail.Text = "other@mobiletv.example"
-        w.tbRPass.Text = "secret"
-        w.tbRPassConfirm.Text = "secret"
-        w.cbCountry.SelectedItem = "Spain"
-        w.tbRDOBYear.Text = "1980"
-        w.tbRDOBMonth.Text = "5"
-        w.tbRDOBDay.Text = "17"
-        w.RadioButtonSex1.Checked = True
-        w.cbTerms.Checked = True
+        fillSignUp(w, "other@mobiletv.example")
         Tap(w.bRRegister)
         Tap(w.bRConfirmYes)
         StringAssert.StartsWith("Username already exists.", w.tbErrorMessage.Text)
