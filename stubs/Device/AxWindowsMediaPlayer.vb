@@ -148,7 +148,7 @@ Namespace AxWMPLib
             Dim rate As Integer = -1
             Try
                 Dim request As WebRequest = WebRequest.Create(address)
-                request.Timeout = 20000
+                request.Timeout = 90000
                 Using response As WebResponse = request.GetResponse()
                     Using reader As New StreamReader(response.GetResponseStream())
                         Dim found As Match = Regex.Match(reader.ReadToEnd(), "frameRate=(\d+)")
