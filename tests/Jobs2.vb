@@ -9,6 +9,7 @@ Partial Public Class Jobs
         Press(w, Keys.Right)
         Press(w, Keys.Right)
         Assert.AreEqual("Liga Total", w.OSD2.Text)
+        Assert.AreEqual("<All Channels>" & vbCrLf, w.OSD1.Text)
         Tick(w.tmrMessage)
         Tick(w.tmrPlay)
         StringAssert.StartsWith("Connecting Liga Total", w.OSD2.Text)
