@@ -193,6 +193,16 @@ Namespace AxWMPLib
                          End Sub, Nothing)
         End Sub
 
+        ' Keeps the player inside its parent's client area: Mono's layout grows a control that is
+        ' anchored on four sides and overhangs a scrolling form on every layout pass.
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+            If Parent IsNot Nothing Then
+                width = Math.Min(width, Math.Max(0, Parent.ClientSize.Width - x))
+                height = Math.Min(height, Math.Max(0, Parent.ClientSize.Height - y))
+            End If
+            MyBase.SetBoundsCore(x, y, width, height, specified)
+        End Sub
+
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             e.Graphics.DrawString(statusValue & vbCrLf & urlValue, Font, Brushes.White, 4, 4)
