@@ -8,14 +8,14 @@ mkdir -p run "${XDG_CONFIG_HOME:-$HOME/.config}/Volatile"
 dotnet build stubs/Server/Server.vbproj -nologo -v q >>run/build.log || { cat run/build.log; exit 1; }
 if [ -z "$DISPLAY" ]; then
   Xvfb :$SCREEN -screen 0 240x320x24 -nolisten tcp >/dev/null 2>&1 &
-  XVFB=$!
+  SCREEN_PIDS=$!
   export DISPLAY=:$SCREEN
   for i in $(seq 100); do [ -e /tmp/.X11-unix/X$SCREEN ] && break; sleep 0.1; done
   matchbox-window-manager -use_titlebar no >/dev/null 2>&1 &
-  XVFB="$XVFB $!"
+  SCREEN_PIDS="$SCREEN_PIDS $!"
 fi
 mono stubs/Server/bin/Debug/net48/NorrariaServer.exe "$PORT" "$PWD/run/$NAME-outbox.txt" >run/$NAME.log 2>&1 &
 SERVER=$!
-trap 'kill $SERVER ${XVFB:-} 2>/dev/null || true' EXIT
+trap 'kill $SERVER ${SCREEN_PIDS:-} 2>/dev/null || true' EXIT
 for i in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.1; done
 export FONTCONFIG_FILE=$PWD/stubs/fonts.conf MONO_IOMAP=all http_proxy=http://127.0.0.1:$PORT
