@@ -5,10 +5,10 @@ set -e
 cd "$(dirname "$0")"
 PORT=${NORRARIA_TEST_PORT:-8643} SCREEN=78 NAME=test-server
 mkdir -p run
-rm -f run/test-server-outbox.txt
+rm -f run/$NAME-outbox.txt
 dotnet build tests/Tests.vbproj -nologo -v q >run/build.log || { cat run/build.log; exit 1; }
 . stubs/Server/around.sh
-export NORRARIA_SERVER_LOG=$PWD/run/test-server.log NORRARIA_OUTBOX=$PWD/run/test-server-outbox.txt
+export NORRARIA_SERVER_LOG=$PWD/run/$NAME.log NORRARIA_OUTBOX=$PWD/run/$NAME-outbox.txt
 set +e
 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/3.22.0/tools/nunit3-console.exe tests/bin/Debug/net48/Tests.dll \
   --inprocess --workers=0 --result=run/TestResult.xml --noheader 2>&1 | tee run/test.log

@@ -27,11 +27,7 @@ Module App
 
     ' Lets the message loop run for the given time.
     Public Sub Pump(ByVal milliseconds As Integer)
-        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
-        While Date.Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
+        WaitFor(Function() False, milliseconds)
     End Sub
 
     ' Lets the message loop run until the condition holds, at most the given time.
@@ -111,5 +107,10 @@ Module App
     ' What the server replacement has logged so far.
     Public Function ServerLog() As String
         Return IO.File.ReadAllText(Environment.GetEnvironmentVariable("NORRARIA_SERVER_LOG"))
+    End Function
+
+    ' The mail the server replacement has sent so far.
+    Public Function Outbox() As String
+        Return IO.File.ReadAllText(Environment.GetEnvironmentVariable("NORRARIA_OUTBOX"))
     End Function
 End Module

@@ -100,7 +100,7 @@ Partial Public Class Jobs
         w.tbMailLostPass.Text = "demo@mobiletv.example"
         Tap(w.bLostPass)
         StringAssert.StartsWith("Instructions to recover your password have been sent", w.lLostPassText.Text)
-        StringAssert.Contains("To: demo@mobiletv.example", IO.File.ReadAllText(Environment.GetEnvironmentVariable("NORRARIA_OUTBOX")))
+        StringAssert.Contains("To: demo@mobiletv.example", Outbox())
         Tap(w.bLostPass)
     End Sub
 

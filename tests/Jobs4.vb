@@ -39,7 +39,7 @@ Partial Public Class Jobs
         news.tbTo.Text = "ana@mobiletv.example"
         Tap(news.bShare)
         Assert.AreEqual("Mail sent", news.tbErrorMessage.Text)
-        Assert.IsTrue(WaitFor(Function() IO.File.ReadAllText(Environment.GetEnvironmentVariable("NORRARIA_OUTBOX")).Contains("To: ana@mobiletv.example")))
+        Assert.IsTrue(WaitFor(Function() Outbox().Contains("To: ana@mobiletv.example")))
         Tap(news.bMessageOK)
 
         Tap(news.bSMS)

@@ -24,6 +24,7 @@ Module Server
     Private ReadOnly counts As New Dictionary(Of String, Integer)
     Private ReadOnly random As New Random()
     Private ReadOnly gate As New Object()
+    Private Const noSession As String = "NO|SessionID does not exist or already logged out"
 
     Sub Main(ByVal args() As String)
         Dim port As String = If(args.Length > 0, args(0), "8642")
@@ -43,7 +44,7 @@ Module Server
     Private Sub serve(ByVal context As HttpListenerContext)
         Dim status As Integer = 200
         Dim body() As Byte
-        If context.Request.Url.Host = "streams.mobiletv.example" And frameRates.ContainsKey(context.Request.Url.AbsolutePath.Trim("/"c)) AndAlso frameRates(context.Request.Url.AbsolutePath.Trim("/"c)) = "hang" Then
+        If context.Request.Url.Host = "streams.mobiletv.example" And frameRate(context.Request.Url) = "hang" Then
             Threading.Thread.Sleep(60000)
         End If
         Try
@@ -139,17 +140,23 @@ Module Server
                     text = "var sGeobytesInternet="""";var sGeobytesTimezone="""";"
                 End If
             Case Else
-                If url.Host.ToLower() = "streams.mobiletv.example" And frameRates.ContainsKey(url.AbsolutePath.Trim("/"c)) AndAlso frameRates(url.AbsolutePath.Trim("/"c)) <> "hang" Then
-                    text = "frameRate=" & frameRates(url.AbsolutePath.Trim("/"c))
-                ElseIf url.Host.ToLower() = "streams.mobiletv.example" Then
-                    status = 404
-                    text = "Not broadcasting"
-                Else
+                If url.Host.ToLower() <> "streams.mobiletv.example" Then
                     status = 502
                     text = "Host not served here"
+                ElseIf frameRate(url) <> "" And frameRate(url) <> "hang" Then
+                    text = "frameRate=" & frameRate(url)
+                Else
+                    status = 404
+                    text = "Not broadcasting"
                 End If
         End Select
         Return Encoding.UTF8.GetBytes(text)
+    End Function
+
+    ' The frame rate that streams.txt gives the stream at this address, or "".
+    Private Function frameRate(ByVal url As Uri) As String
+        Dim stream As String = url.AbsolutePath.Trim("/"c)
+        Return If(frameRates.ContainsKey(stream), frameRates(stream), "")
     End Function
 
     Private Function arg(ByVal q As Dictionary(Of String, String), ByVal name As String) As String
@@ -202,7 +209,6 @@ Module Server
     End Function
 
     Private Function action(ByVal q As Dictionary(Of String, String)) As String
-        Const noSession As String = "NO|SessionID does not exist or already logged out"
         Dim ac As String = arg(q, "ac")
         Dim sid As String = arg(q, "sid")
         Dim user As User = If(sessions.ContainsKey(sid), sessions(sid), Nothing)
@@ -284,7 +290,7 @@ Module Server
             If Not mail(found.Mail, "Recover your theNorraria password", "User " & found.Name & ", answer this mail to get a new password.") Then Return "NO|Error Sending Mail"
             Return "OK|Instructions sent|"
         End If
-        If user Is Nothing Then Return "NO|SessionID does not exist or already logged out"
+        If user Is Nothing Then Return noSession
         log("share by " & arg(q, "c") & " from " & user.Name)
         If arg(q, "c") = "mail" Then
             If Not mail(arg(q, "e"), arg(q, "from") & " invites you to theNorraria", "Hi " & arg(q, "dest") & ", " & arg(q, "from") & " has invited you to theNorraria.") Then Return "NO|Error Sending Mail"
