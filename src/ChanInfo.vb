@@ -409,7 +409,7 @@ Public Class ChanInfo
     Private Sub llWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles llWeb.Click
         tbUserComment.Text = llWeb.Text
         enlargeCommentPanel()
-        Browser.Navigate(New Uri(llWeb.Text))
+        Browser.Navigate(llWeb.Text)
 
     End Sub
 
@@ -687,7 +687,7 @@ Public Class ChanInfo
             ' The cid variable is a placeholder to make it fit to the general subroutine
             ' but it does not mean anything in this case
 
-            result = serverRequest(16, "&t=" & tbComment.Text & "&cid=" & Channel(0))
+            result = serverRequest(16, "&t=" & Uri.EscapeDataString(tbComment.Text) & "&cid=" & Channel(0))
 
             hideCommentForm()
         Else

@@ -296,6 +296,7 @@ Public Class ChanNews
                     Process.StartInfo = New System.Diagnostics.ProcessStartInfo(command, arguments)
                     Process.StartInfo.UseShellExecute = False
                     Process.Start()
+                    Process.Dispose()
 
                     aServerRequest(13, "bt")
                     'Beam file by Bluetooth
@@ -328,7 +329,7 @@ Public Class ChanNews
                 If correctFriendName() Then
                     If validEmail(tbTo.Text) Then
                         aServerRequest(13, "mail&e=" & tbTo.Text & "&dest=" _
-                                                & tbFriendName.Text & "&from=" & m_strUser)
+                                                & Uri.EscapeDataString(tbFriendName.Text) & "&from=" & Uri.EscapeDataString(m_strUser))
                         showMessage("Mail sent", "Share", 1)
                         tbTo.Text = "Friend's e-mail address"
                         tbFriendName.Text = "Your friend's name"
@@ -481,7 +482,7 @@ Public Class ChanNews
 
         Select Case data.Name
             Case "tbNewName"
-                nResult = serverRequest(20, "&name=" & tbNewName.Text)
+                nResult = serverRequest(20, "&name=" & Uri.EscapeDataString(tbNewName.Text))
                 Select Case nResult
                     Case 0
                         lCurrentName.Text = tbNewName.Text
@@ -511,6 +512,8 @@ Public Class ChanNews
                         Case Else
                             showMessage(m_strResponseError, "Sorry", 1)
                     End Select
+                Else
+                    showMessage("Incorrect e-mail address", "Warning", 1)
                 End If
 
         End Select

@@ -83,7 +83,7 @@ Public Class ChanShow
                         ' pnlCheck is the next panel if one exists, otherwise the current one. A
                         ' hidden next panel means the last channel on the page, so Down moves to
                         ' the menu bar instead.
-                        If (chanIndex + 1) < resPanels.Count Then
+                        If (chanIndex + 1) <= resPanels.Count Then
                             pnlCheck = resPanels(chanIndex + 1)
                         Else
                             pnlCheck = resPanels(chanIndex)
@@ -408,7 +408,7 @@ Public Class ChanShow
         'update current page
         If currPage > 1 Then
             currPage = currPage - 1
-        Else
+        ElseIf maxPages > 0 Then
             currPage = maxPages
         End If
         ResPagesLbl.Text = currPage & "/" & maxPages
@@ -1366,10 +1366,11 @@ Public Class ChanShow
             Next
 
             ' In the Favorites view a removed channel must drop out, so the list is rebuilt and
-            ' the cursor returns to the first panel.
+            ' the cursor returns to the first panel of the first page.
             If m_strLastCatLabel = "Favorites" Then
                 m_aChannels = copyCol(m_aFavList)
                 ResTitle.Text = "FILTER ON: Favorites (" & m_aChannels.Count & ")"
+                currPage = 1
                 chanIndex = 1
                 seleIndex = 0
                 filterChannels()
@@ -1382,7 +1383,7 @@ Public Class ChanShow
 
     Private Sub PBChanInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBChanInfo.Click
 
-        selMenuItem = 3 'Setting exact location for PBSelection
+        selMenuItem = 2 'Setting exact location for PBSelection
         placeSelection()
 
         'Get correct selected channel index.
@@ -1422,7 +1423,7 @@ Public Class ChanShow
     End Sub
 
     Private Sub PBPrevPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBPrevPage.Click
-        selMenuItem = 2
+        selMenuItem = 3
         placeSelection()
         unSelect()
         highlightresult2(0)

@@ -187,7 +187,7 @@ Module Globals
             m_strUser = getRegistryValue(m_strRegSoftware, "User")
             m_strPass = getRegistryValue(m_strRegSoftware, "Pass")
             Dim updateTo As String = getRegistryValue(m_strRegSoftware, "NeedUpdate")
-            If updateTo.StartsWith("2") Then
+            If Not updateTo Is Nothing AndAlso updateTo.StartsWith("2") Then
                 m_bJustUpdated = True
                 m_strUpdateToVersion = getRegistryValue(m_strRegSoftware, "Version")
                 setRegistryValue("NeedUpdate", 0)
@@ -812,7 +812,7 @@ Module Globals
                             Dim chan(CHANLIST_FIELDS) As String
                             ' Go through the list adding every fav to the collection
                             Dim i, j As Integer
-                            For i = 1 To login.Length - 1
+                            For i = 2 To login.Length - 1
                                 j = GetChannelIndex(login(i), m_aAllChannels)
                                 If j <> 0 Then
                                     m_aFavList.Add(m_aAllChannels(GetChannelIndex(login(i), m_aAllChannels)))
@@ -1021,6 +1021,8 @@ Module Globals
                                     If dlfile(m_strTheNorrariaNewVersionExeURL, m_strTheNorrariaUpdateFile) = False Then
                                         Exit For
                                     End If
+                                    Exit For
+                                ElseIf ((System.Convert.ToInt32(m_strVer(n)) > Convert.ToInt32(m_strNewVer(n)))) Then
                                     Exit For
                                 End If
                             Next

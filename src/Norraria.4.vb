@@ -656,7 +656,7 @@ Partial Public Class Norraria
                 ' Only the date parts are compared, so a folder written earlier today survives and
                 ' one from yesterday is removed.
                 If Date.Compare(Directory.GetLastWriteTime(dirs(i)).Date, strtDate) < 0 Then
-                    Directory.Delete(dirs(i))
+                    Directory.Delete(dirs(i), True)
 
                 End If
             Catch ex As Exception

@@ -102,6 +102,7 @@ Partial Public Class Norraria
 			If Me.CurrentChannel <> 0 Then
 				Me.Launch_Channel(CurrentChannel, bg)
 			Else
+				Me.CurrentChannel = 1
 				Me.Launch_Channel(1, bg)
 			End If
 		End If
@@ -396,7 +397,7 @@ Partial Public Class Norraria
                                 End If
                                 Me.tmrOSD2Animation.Enabled = False
                             Case Else
-                                If Not CurrentAxWMP.status.IndexOf("%") = -1 Then
+                                If Not OtherAxWMP.status.IndexOf("%") = -1 Then
                                     sMessage = "Buffering " + futureChannel(chanField.NAME)
                                 Else
                                     sMessage = "Waiting for " + futureChannel(chanField.NAME)
@@ -750,7 +751,7 @@ Partial Public Class Norraria
 
     '' listselection change on Icon
     Private Sub pbMiniIcon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbMiniIcon.Click
-        If Me.pnlBanner.Visible = False Or Me.pnlLoginRegister.Visible = False Then
+        If Me.pnlBanner.Visible = False And Me.pnlLoginRegister.Visible = False Then
             pnlListSelection.Visible = True
             pnlListSelection.BringToFront()
         End If
@@ -947,6 +948,10 @@ Partial Public Class Norraria
     Private Sub resetMenuTimer()
 
         Me.tmrMenu.Interval = MENU_TIMER_INTERVAL
+        If Me.tmrMenu.Enabled Then
+            Me.tmrMenu.Enabled = False
+            Me.tmrMenu.Enabled = True
+        End If
 
     End Sub
 

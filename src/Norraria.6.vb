@@ -470,7 +470,7 @@ Partial Public Class Norraria
         End If
 
         Dim res As Integer
-        res = serverRequest(0, "u=" & user & "&p=" & pass)
+        res = serverRequest(0, "u=" & Uri.EscapeDataString(user) & "&p=" & pass)
 
         Select Case res
             Case 0

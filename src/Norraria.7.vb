@@ -144,13 +144,12 @@ Partial Public Class Norraria
 
     End Sub
     Private Sub checkNumberOnly(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbRDOBYear.TextChanged, tbRDOBDay.TextChanged, tbRDOBMonth.TextChanged
-        Static b As String
         Dim typeBox As TextBox = sender
         With typeBox
             If .Text Like "*[!0-9]*" Then
-                .Text = b
+                .Text = .Tag
             Else
-                b = .Text
+                .Tag = .Text
             End If
         End With
     End Sub
@@ -167,7 +166,7 @@ Partial Public Class Norraria
         End If
 
         'Execute signIn
-        nResult = Globals.serverRequest(9, "u=" & Me.tbRUser.Text & "&p=" & codedPass & "&e=" & Me.tbRMail.Text & "&a=" & strDOB & "&s=" & sex & "&c=" & Me.cbCountry.SelectedItem.ToString() & "&m=" & Me.cbMails.Checked.ToString)
+        nResult = Globals.serverRequest(9, "u=" & Uri.EscapeDataString(Me.tbRUser.Text) & "&p=" & codedPass & "&e=" & Me.tbRMail.Text & "&a=" & strDOB & "&s=" & sex & "&c=" & Me.cbCountry.SelectedItem.ToString() & "&m=" & Me.cbMails.Checked.ToString)
         Select Case nResult
             Case 0      ' OK from server!
                 Me.pnlSignUpForm.Visible = False

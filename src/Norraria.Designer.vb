@@ -1239,7 +1239,6 @@ Partial Class Norraria
         Me.cbCountry.Items.Add("Ukraine")
         Me.cbCountry.Items.Add("United Arab Emirates")
         Me.cbCountry.Items.Add("United Kingdom")
-        Me.cbCountry.Items.Add("United Kingdom")
         Me.cbCountry.Items.Add("United States")
         Me.cbCountry.Items.Add("United States Minor Outlying Islands")
         Me.cbCountry.Items.Add("Uruguay")

@@ -157,3 +157,56 @@ Partial Public Class Jobs
         Tap(list.PBBack)
     End Sub
 End Class
+
+Partial Public Class Jobs
+
+    <Test, Order(35)>
+    Public Sub TheFavouritesListFollowsItsRemovals()
+        Dim w = Main
+        Tap(w.PBChanList)
+        Dim list = Opened(Of Global.Norraria.ChanShow)()
+        While list.currPage <> 1
+            Press(list, Keys.Right)
+        End While
+        For i As Integer = 1 To list.maxRes
+            Press(list, Keys.Up)
+        Next
+        For i As Integer = 1 To list.maxRes
+            Tap(list.PBAddFav)
+            If i < list.maxRes Then Press(list, Keys.Down)
+        Next
+        Press(list, Keys.Right)
+        Tap(list.PBAddFav)
+        Tap(list.PBBack)
+        Dim favourites As Integer = list.maxRes + 1
+        Assert.AreEqual(favourites, Globals.m_aFavList.Count)
+
+        Tap(w.PBShowFavs)
+        Tap(w.PBManage)
+        list = Opened(Of Global.Norraria.ChanShow)()
+        Assert.AreEqual("FILTER ON: Favorites (" & favourites & ")", list.ResTitle.Text)
+        Do
+            Press(list, Keys.Right)
+        Loop Until list.currPage = 2
+        Tap(list.PBAddFav)
+        Assert.AreEqual("1/1", list.ResPagesLbl.Text, "the second page went with its only favourite")
+        Assert.IsTrue(list.resPanels(1).Visible)
+
+        Tap(list.PBAddFav)
+        Dim last As Integer = Globals.m_aFavList.Count
+        For i As Integer = 1 To last
+            Press(list, Keys.Down)
+        Next
+        Assert.AreEqual(last, list.chanIndex, "Down on the last favourite goes to the menu")
+        Assert.IsTrue(list.PBSelection.Visible)
+
+        Press(list, Keys.Up)
+        For i As Integer = 1 To last
+            Tap(list.PBAddFav)
+        Next
+        Assert.AreEqual(0, Globals.m_aFavList.Count)
+        Tap(list.PBPrevPage)
+        Assert.AreEqual("-/-", list.ResPagesLbl.Text)
+        Tap(list.PBBack)
+    End Sub
+End Class

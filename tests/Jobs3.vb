@@ -161,6 +161,12 @@ Partial Public Class Jobs
         Assert.IsFalse(info.pnlWriteComment.Visible)
         Assert.IsFalse(info.pnlError.Visible)
         Assert.IsTrue(WaitFor(Function() ServerLog().Contains("ac=ppos&t=Great show&cid=4&")))
+        Tap(info.PBComment)
+        info.tbComment.Text = "Tom & Jerry = 1+1 #2"
+        Tap(info.bSend)
+        Using page As New Net.WebClient()
+            StringAssert.Contains("Tom &amp; Jerry = 1+1 #2", page.DownloadString("http://comments.example/do.php?ac=cmt&cid=4"))
+        End Using
 
         Dim small As Integer = info.pnlShowComments.Height
         Press(info, Keys.Up)
@@ -172,6 +178,8 @@ Partial Public Class Jobs
 
         Press(info, Keys.Right)
         Assert.AreEqual("Court Side", info.lChanName.Text)
+        Tap(info.llWeb)
+        Assert.AreEqual("www.courtside.example", info.tbUserComment.Text)
         Press(info, Keys.Left)
         Press(info, Keys.Left)
         Assert.AreEqual("Liga Total", info.lChanName.Text)

@@ -130,6 +130,7 @@ Partial Public Class Jobs
         Dim today As String = IO.Path.Combine(volatile, "today")
         IO.Directory.CreateDirectory(old)
         IO.Directory.CreateDirectory(today)
+        IO.File.WriteAllText(IO.Path.Combine(old, "cached"), "")
         IO.Directory.SetLastWriteTime(old, Date.Now.AddDays(-1))
 
         Dim w = Main

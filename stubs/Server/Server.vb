@@ -238,7 +238,7 @@ Module Server
                 sessions.Remove(sid)
                 Return "OK"
             Case "lfav"
-                Return "OK" & String.Concat(user.Favs.Select(Function(id) "|" & id))
+                Return "OK|" & user.Favs.Count & String.Concat(user.Favs.Select(Function(id) "|" & id))
             Case "cfav"
                 If Not user.Favs.Contains(arg(q, "i")) Then user.Favs.Add(arg(q, "i"))
                 Return "OK"
