@@ -156,9 +156,6 @@ Partial Public Class Jobs
         Assert.AreEqual("1/" & pages, list.ResPagesLbl.Text)
         Tap(list.PBBack)
     End Sub
-End Class
-
-Partial Public Class Jobs
 
     <Test, Order(35)>
     Public Sub TheFavouritesListFollowsItsRemovals()
