@@ -1,4 +1,4 @@
-' Jobs J11 to J15: favourites, the working list, the TV list, search, channel info.
+' Favourites, the working list, the TV list, search, channel info.
 Partial Public Class Jobs
 
     Private Sub addPlayingToFavorites(ByVal w As Global.Norraria.Norraria, ByVal name As String)
@@ -9,7 +9,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(11)>
-    Public Sub J11_FavouritesAddPageAndPlay()
+    Public Sub FavouritesAddPageAndPlay()
         Dim w = Started()
         addPlayingToFavorites(w, "Liga Total")
         Assert.AreEqual("Liga Total added to Favorites", w.OSD2.Text)
@@ -61,7 +61,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(12)>
-    Public Sub J12_ChooseTheWorkingList()
+    Public Sub ChooseTheWorkingList()
         Dim w = Started()
         Tap(w.pbMiniIcon)
         Assert.IsTrue(w.pnlListSelection.Visible)
@@ -87,7 +87,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(13)>
-    Public Sub J13_TvListPagesFiltersAndPlays()
+    Public Sub TvListPagesFiltersAndPlays()
         Dim w = Started()
         Tap(w.PBChanList)
         Dim list = Opened(Of Global.Norraria.ChanShow)()
@@ -125,7 +125,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(14)>
-    Public Sub J14_SearchFindsChannelsOrSaysNone()
+    Public Sub SearchFindsChannelsOrSaysNone()
         Dim w = Started()
         Tap(w.PBSearch)
         Dim list = Opened(Of Global.Norraria.ChanShow)()
@@ -142,7 +142,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(16)>
-    Public Sub J15_ChannelInfoCommentsAndNavigation()
+    Public Sub ChannelInfoCommentsAndNavigation()
         Dim w = Started()
         Tap(w.PBChanInfo)
         Dim info = Opened(Of Global.Norraria.ChanInfo)()

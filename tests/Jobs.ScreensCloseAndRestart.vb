@@ -1,8 +1,8 @@
-' Jobs J16 to J20: news, profile and share; banner; update check; close; the next start.
+' News, profile and share; banner; update check; close; the next start.
 Partial Public Class Jobs
 
     <Test, Order(17)>
-    Public Sub J16_NewsProfileAndShare()
+    Public Sub NewsProfileAndShare()
         Dim w = Started()
         Tap(w.PBShowProperties)
         Dim news = Opened(Of Global.Norraria.ChanNews)()
@@ -68,7 +68,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(15)>
-    Public Sub J17_BannerStopsAndMutesThenHides()
+    Public Sub BannerStopsAndMutesThenHides()
         Dim w = Started()
         Assert.IsTrue(WaitFor(Function() w.CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsPlaying))
         Press(w, Keys.B)
@@ -83,7 +83,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(18)>
-    Public Sub J18_UpdateCheckDownloadsANewerVersion()
+    Public Sub UpdateCheckDownloadsANewerVersion()
         Dim w = Started()
         Dim update As String = IO.Path.Combine(Globals.m_strAppDir, "theNorrariap.upd")
         IO.File.Delete(update)
@@ -100,7 +100,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(19)>
-    Public Sub J19_CloseSavesSaysByeAndLogsOut()
+    Public Sub CloseSavesSaysByeAndLogsOut()
         Dim w = Started()
         w.Close()
         Dim bye = Opened(Of Global.Norraria.Starter)()
@@ -121,7 +121,7 @@ End Class
 Partial Public Class Jobs
 
     <Test, Order(20)>
-    Public Sub J20_NextStartAfterAnUpdate()
+    Public Sub NextStartAfterAnUpdate()
         Dim key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Globals.m_strRegSoftware, True)
         key.SetValue("NeedUpdate", "2")
         key.SetValue("Version", "0.20")
@@ -146,7 +146,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(21)>
-    Public Sub J03_TheNextStartLogsInWithTheStoredUser()
+    Public Sub TheNextStartLogsInWithTheStoredUser()
         Dim w = Main
         Assert.IsFalse(w.pnlLoginRegister.Visible)
         StringAssert.Contains("ac=lin&u=demo&p=" & Globals.getMd5Hash("demo") & "&", ServerLog().Split(ControlChars.Lf).Last(Function(l) l.Contains("ac=lin&")))

@@ -1,8 +1,8 @@
-' Jobs J06 to J10: watching, volume, stop and play, playback faults, menus.
+' Watching, volume, stop and play, playback faults, menus.
 Partial Public Class Jobs
 
     <Test, Order(6)>
-    Public Sub J06_TheIdlePlayerLoadsTheNextChannelAndTakesOver()
+    Public Sub TheIdlePlayerLoadsTheNextChannelAndTakesOver()
         Dim w = Started()
         Assert.IsTrue(Playing(w, "Canal Noticias"))
         Dim first = w.CurrentAxWMP
@@ -21,7 +21,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(7)>
-    Public Sub J07_VolumeStepsUpBySixAndDownByFourWithinBounds()
+    Public Sub VolumeStepsUpBySixAndDownByFourWithinBounds()
         Dim w = Started()
         Dim other = If(w.CurrentAxWMP Is w.AxWMP1, w.AxWMP2, w.AxWMP1)
         w.CurrentAxWMP.settings.volume = 97
@@ -38,7 +38,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(8)>
-    Public Sub J08_StopThenPlayAgain()
+    Public Sub StopThenPlayAgain()
         Dim w = Started()
         Tap(w.PBDummyPlayStop)
         Assert.AreEqual(WMPLib.WMPPlayState.wmppsStopped, w.CurrentAxWMP.playState)
@@ -50,7 +50,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(9)>
-    Public Sub J09_PlaybackFaultsAndStatistics()
+    Public Sub PlaybackFaultsAndStatistics()
         Dim w = Started()
         TuneTo(w, "Night Owl News")
         Assert.IsTrue(WaitFor(Function() w.OSD2.Text = "Night Owl News not broadcasting"))
@@ -83,7 +83,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(10)>
-    Public Sub J10_MenusOpenMoveRunAndClose()
+    Public Sub MenusOpenMoveRunAndClose()
         Dim w = Started()
         TuneTo(w, "Liga Total")
         Assert.IsTrue(Playing(w, "Liga Total"))

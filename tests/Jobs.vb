@@ -1,10 +1,10 @@
-' One test a job of jobs.md, through the program's own windows as the program joins them, with
+' One test a job, through the program's own windows as the program joins them, with
 ' the server replacement behind http_proxy.
 <TestFixture, SingleThreaded>
 Partial Public Class Jobs
 
     <Test, Order(1)>
-    Public Sub J01_StartShowsTheSplashThenTheLoginForm()
+    Public Sub StartShowsTheSplashThenTheLoginForm()
         Dim w = Started()
         Dim splash As Global.Norraria.Starter = Field(w, "starterform")
         Assert.AreEqual("Ready", splash.Loading2.Text)
@@ -16,7 +16,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(2)>
-    Public Sub J02_ConnectivityStatesAndRetry()
+    Public Sub ConnectivityStatesAndRetry()
         Dim w = Started()
         Globals.checkNetworkState(0)
         Invoke(w, "initLogin")
@@ -53,7 +53,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(3)>
-    Public Sub J04_SignUpChecksEachFieldThenRegisters()
+    Public Sub SignUpChecksEachFieldThenRegisters()
         Dim w = Started()
         Tap(w.bRegister)
         Assert.IsTrue(w.pnlSignUpForm.Visible)
@@ -83,7 +83,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(4)>
-    Public Sub J05_LostPasswordGivesTheHintOrMailsInstructions()
+    Public Sub LostPasswordGivesTheHintOrMailsInstructions()
         Dim w = Started()
         Tap(w.llLostPass)
         Assert.IsTrue(w.pnlLostPass.Visible)
@@ -105,7 +105,7 @@ Partial Public Class Jobs
     End Sub
 
     <Test, Order(5)>
-    Public Sub J03_LogInDownloadsTheListAndStartsAChannel()
+    Public Sub LogInDownloadsTheListAndStartsAChannel()
         Dim w = Started()
         Tap(w.bLogin)
         Assert.IsTrue(w.pnlLoginError.Visible)
