@@ -7,7 +7,7 @@
 Public Class ChanInfo
 
     ' Channel array - defined by the channel launching the Info screen
-    Public Channel(13) As String
+    Public Channel(CHANLIST_FIELDS) As String
 
     ' Which menu place is selected - defined by keypad input
     Dim selMenuItem As Integer = 0
@@ -52,8 +52,8 @@ Public Class ChanInfo
         setLayout()
         ' Neighbouring channels are found from chanIndex, so it must match Channel(0) before any
         ' Left or Right key.
-        chanIndex = GetChannelIndex(Channel(0), m_aChannels)
-        setfavimage(Channel(0), PBAddFav)
+        chanIndex = GetChannelIndex(Channel(chanField.ID), m_aChannels)
+        setfavimage(Channel(chanField.ID), PBAddFav)
         pnlShowComments.BringToFront()
         chanInfoLoaded = True
     End Sub
@@ -215,14 +215,14 @@ Public Class ChanInfo
     ''' <remarks></remarks>
     Private Sub setImages()
         ' Set the button and comment image
-        setfavimage(Channel(0), PBAddFav)
+        setfavimage(Channel(chanField.ID), PBAddFav)
         pbFav.Image = My.Forms.Norraria.ilIconsRect.Images(5)
         pbFavW.Image = My.Forms.Norraria.ilIconsRect.Images(5)
-        PBPlay.Image = My.Forms.Norraria.ilButtons.Images(8)
-        PBComment.Image = My.Forms.Norraria.ilButtons.Images(18)
-        PBPrevChannel.Image = My.Forms.Norraria.ilButtons.Images(2)
-        PBNextChannel.Image = My.Forms.Norraria.ilButtons.Images(3)
-        PBBack.Image = My.Forms.Norraria.ilButtons.Images(15)
+        PBPlay.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.CHANPLAY)
+        PBComment.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.COMMENT)
+        PBPrevChannel.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.LEFT)
+        PBNextChannel.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.RIGHT)
+        PBBack.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.BACK)
     End Sub
     ''' <summary>
     ''' Set the label contents programmatically
@@ -232,17 +232,17 @@ Public Class ChanInfo
         'Add the User comments
         tbUserComment.Text = "User comments"
         ' Fill the Label fields
-        lChanName.Text = Channel(1)
-        lblWritecommentChannel.Text = Channel(1)
-        lChanMetaData.Text = Channel(3)
-        Dim cont As Integer = 9
+        lChanName.Text = Channel(chanField.NAME)
+        lblWritecommentChannel.Text = Channel(chanField.NAME)
+        lChanMetaData.Text = Channel(chanField.CATEGORY)
+        Dim cont As Integer = chanField.TAG1
         Try
 
             ' And does not short-circuit, so every operand is read even when cont reaches 13. A
             ' Nothing entry, or an array shorter than 14, throws here. The Catch then only ends
             ' the category list and the rest of setLabels still runs. At most indexes 9 to 12 are
             ' appended.
-            While Not Channel(cont).Equals("empty") And cont < 13 And Not Channel(cont).Equals("0")
+            While Not Channel(cont).Equals("empty") And cont < chanField.STATUS And Not Channel(cont).Equals("0")
                 lChanMetaData.Text = lChanMetaData.Text & " | " & Channel(cont)
                 cont = cont + 1
             End While
@@ -252,9 +252,9 @@ Public Class ChanInfo
         End Try
         ' Example: Channel(3) "cat1", Channel(9) "News", Channel(10) "empty" and Channel(4) "ES"
         ' give "cat1 | News | ES".
-        lChanMetaData.Text = lChanMetaData.Text & " | " & Channel(4)
-        tbChanInfo.Text = Channel(7).TrimStart(" "c)
-        llWeb.Text = Channel(6)
+        lChanMetaData.Text = lChanMetaData.Text & " | " & Channel(chanField.COUNTRY)
+        tbChanInfo.Text = Channel(chanField.COMMENT).TrimStart(" "c)
+        llWeb.Text = Channel(chanField.WEBSITE)
         ' Lets the new texts paint before the callers start the slower browser navigation.
         Application.DoEvents()
     End Sub
@@ -270,13 +270,13 @@ Public Class ChanInfo
         If isFavorite(id) Then
             ' pb only gets the button image; the favourite markers are always this form's pbFav
             ' and pbFavW.
-            pb.Image = My.Forms.Norraria.ilButtons.Images(14)
+            pb.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.REMOVEFAV)
             pbFav.Visible = True
             pbFav.BringToFront()
             pbFavW.Visible = True
             pbFavW.BringToFront()
         Else
-            pb.Image = My.Forms.Norraria.ilButtons.Images(13)
+            pb.Image = My.Forms.Norraria.ilButtons.Images(buttonsImage.ADDFAV)
             pbFav.Visible = False
             pbFavW.Visible = False
         End If
@@ -310,7 +310,7 @@ Public Class ChanInfo
         End If
         Channel = m_aChannels.Item(chanIndex) ' Load the new value
         setLabels() 'Reload labels
-        setfavimage(Channel(0), PBAddFav) '  Recheck it fav
+        setfavimage(Channel(chanField.ID), PBAddFav) '  Recheck it fav
         setBrowserURL() ' Replace URL in the bottom-left Web browser
     End Sub
 
@@ -332,7 +332,7 @@ Public Class ChanInfo
         End If
         Channel = m_aChannels.Item(chanIndex)
         setLabels() 'Reload labels
-        setfavimage(Channel(0), PBAddFav)
+        setfavimage(Channel(chanField.ID), PBAddFav)
         setBrowserURL() ' Replace URL in the bottom-left Web browser
     End Sub
     ''' <summary>
@@ -377,18 +377,17 @@ Public Class ChanInfo
     ''' <remarks>Done programmatically to improve the Zoom control by avoiding LinkLabels</remarks>
     Private Sub setBrowserURL()
 
-        Dim t_intConnState As Integer = m_nConnState
-        Select Case t_intConnState
+        Select Case m_nConnState
 
-            ' Only state 2 loads the comments; any other connection state shows the built-in
+            ' Only ONLINE loads the comments; any other connection state shows the built-in
             ' offline page.
-            Case 2
+            Case connStates.ONLINE
                 tbUserComment.Text = "User comments"
-                If Browser.Url IsNot Nothing AndAlso Browser.Url.Equals("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(0) & "&sid=" & m_strSid) Then
+                If Browser.Url IsNot Nothing AndAlso Browser.Url.Equals("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid) Then
                     ' This is in case one does Comment after comment. This way, it wont matter we ar in the same URL
                     Browser.Refresh()
                 Else
-                    Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(0) & "&sid=" & m_strSid))
+                    Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid))
                 End If
             Case Else
                 Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'><head><meta http-equiv='Content-Type' " & _
@@ -427,12 +426,12 @@ Public Class ChanInfo
             ' IsBusy leaves it ticking.
             If Not Browser.IsBusy Then
                 LaunchWebTimer2.Enabled = False
-                ' Only state 2 loads the comment page; 3 and every other value show the same
-                ' offline page.
+                ' Only ONLINE loads the comment page; SERVERDOWN and every other value show the
+                ' same offline page.
                 Select Case m_nConnState
-                    Case 2
-                        Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(0) & "&sid=" & m_strSid))
-                    Case 3
+                    Case connStates.ONLINE
+                        Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid))
+                    Case connStates.SERVERDOWN
                         Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'><head><meta http-equiv='Content-Type' " & _
                                         "content='text/html; charset=utf-8' /><title>theNorraria</title><style type='text/css'>" & _
                                         "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
@@ -465,7 +464,7 @@ Public Class ChanInfo
         placeSelection()
         ' Channel(0) is read before Dispose. setIndex receives m_aChannels, which selNextChannel
         ' may have replaced with the full list.
-        My.Forms.Norraria.Launch_Channel(Channel(0), True)
+        My.Forms.Norraria.Launch_Channel(Channel(chanField.ID), True)
         My.Forms.Norraria.setIndex(m_aChannels)
         ' After Dispose only the main form is used.
         Me.Dispose()
@@ -483,7 +482,7 @@ Public Class ChanInfo
         selMenuItem = 1
         placeSelection()
         ' Add/remove from favourites
-        Dim channelid As String = Channel(0)
+        Dim channelid As String = Channel(chanField.ID)
 
         If isFavorite(channelid) Then
             removeFromFavorites(channelid, 2)
@@ -687,7 +686,7 @@ Public Class ChanInfo
             ' The cid variable is a placeholder to make it fit to the general subroutine
             ' but it does not mean anything in this case
 
-            result = serverRequest(16, "&t=" & Uri.EscapeDataString(tbComment.Text) & "&cid=" & Channel(0))
+            result = serverRequest(reqType.SENDCOMMENT, "&t=" & Uri.EscapeDataString(tbComment.Text) & "&cid=" & Channel(chanField.ID))
 
             hideCommentForm()
         Else

@@ -62,11 +62,11 @@ Public Class ChanNews
     End Sub
 
     Private Sub setImages()
-        PBNews.Image = Norraria.ilButtons.Images(17)
-        PBHelpAbout.Image = Norraria.ilButtons.Images(19)
-        PBShare.Image = Norraria.ilButtons.Images(21)
-        PBBack.Image = Norraria.ilButtons.Images(15)
-        PBProfile.Image = Norraria.ilButtons.Images(23)
+        PBNews.Image = Norraria.ilButtons.Images(buttonsImage.NEWS)
+        PBHelpAbout.Image = Norraria.ilButtons.Images(buttonsImage.HELP)
+        PBShare.Image = Norraria.ilButtons.Images(buttonsImage.SHARE)
+        PBBack.Image = Norraria.ilButtons.Images(buttonsImage.BACK)
+        PBProfile.Image = Norraria.ilButtons.Images(buttonsImage.PROFILE)
     End Sub
 
     Private Sub openURL(ByVal index As Integer)
@@ -76,7 +76,7 @@ Public Class ChanNews
         pnlBrowser.Visible = True
         pnlBrowser.BringToFront()
 
-        If m_nConnState <> 0 Then
+        If m_nConnState <> connStates.OFFLINE Then
             Select Case index
                 Case 0
                     lBrowser.Text = "Contact theNorraria"
@@ -105,7 +105,7 @@ Public Class ChanNews
         Try
             LaunchWebTimer.Enabled = False
 
-            If m_nConnState <> 0 Then
+            If m_nConnState <> connStates.OFFLINE Then
                 openURL(1)
             Else
                 Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'>" & _
@@ -128,7 +128,7 @@ Public Class ChanNews
         Try
             If Not Browser.IsBusy Then
                 LaunchWebTimer2.Enabled = False
-                If m_nConnState = 0 Then
+                If m_nConnState = connStates.OFFLINE Then
                     Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'>" & _
                        "<head><meta http-equiv='Content-Type' content='text/html; charset=utf-8' />" & _
                        "<title>theNorraria</title><style type='text/css'>" & _
@@ -298,7 +298,7 @@ Public Class ChanNews
                     Process.Start()
                     Process.Dispose()
 
-                    aServerRequest(13, "bt")
+                    aServerRequest(reqType.SPREAD, "bt")
                     'Beam file by Bluetooth
                 Else
                     showMessage("Bluetooth deactivated or not available." & vbCrLf & _
@@ -314,7 +314,7 @@ Public Class ChanNews
                                 SendSMS(tbTo.Text, "Hi " & tbFriendName.Text & ", " & m_strUser & _
                                         " has invited you to theNorraria. Go To http://www.mobiletv.example" & _
                                         " and get the next killer app.")
-                                aServerRequest(13, "sms")
+                                aServerRequest(reqType.SPREAD, "sms")
                             Catch ex As Exception
                                 showMessage("Error sending message" & vbCrLf & ex.Message.ToString, "Error", 1)
                             End Try
@@ -328,7 +328,7 @@ Public Class ChanNews
             Case sharetype.MAIL
                 If correctFriendName() Then
                     If validEmail(tbTo.Text) Then
-                        aServerRequest(13, "mail&e=" & tbTo.Text & "&dest=" _
+                        aServerRequest(reqType.SPREAD, "mail&e=" & tbTo.Text & "&dest=" _
                                                 & Uri.EscapeDataString(tbFriendName.Text) & "&from=" & Uri.EscapeDataString(m_strUser))
                         showMessage("Mail sent", "Share", 1)
                         tbTo.Text = "Friend's e-mail address"
@@ -482,7 +482,7 @@ Public Class ChanNews
 
         Select Case data.Name
             Case "tbNewName"
-                nResult = serverRequest(20, "&name=" & Uri.EscapeDataString(tbNewName.Text))
+                nResult = serverRequest(reqType.CHANGEDATA, "&name=" & Uri.EscapeDataString(tbNewName.Text))
                 Select Case nResult
                     Case 0
                         lCurrentName.Text = tbNewName.Text
@@ -494,7 +494,7 @@ Public Class ChanNews
 
             Case "tbNewPass"
                 Dim strMd5 As Object = getMd5Hash(tbNewPass.Text)
-                nResult = serverRequest(20, "&pass=" & strMd5)
+                nResult = serverRequest(reqType.CHANGEDATA, "&pass=" & strMd5)
                 Select Case nResult
                     Case 0
                         showMessage("Password changed", "Success", 1)
@@ -504,7 +504,7 @@ Public Class ChanNews
 
             Case "tbNewMail"
                 If validEmail(tbNewMail.Text) Then
-                    nResult = serverRequest(20, "&mail=" & tbNewMail.Text)
+                    nResult = serverRequest(reqType.CHANGEDATA, "&mail=" & tbNewMail.Text)
                     Select Case nResult
                         Case 0
                             lCurrentMail.Text = tbNewMail.Text

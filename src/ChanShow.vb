@@ -210,16 +210,16 @@ Public Class ChanShow
 
     Public Sub setImages()
         If search = True Then
-            PBFilter.Image = Norraria.ilButtons.Images(16)
+            PBFilter.Image = Norraria.ilButtons.Images(buttonsImage.SEARCH)
         Else
-            PBFilter.Image = Norraria.ilButtons.Images(11)
+            PBFilter.Image = Norraria.ilButtons.Images(buttonsImage.FILTEROFF)
         End If
 
-        PBPrevPage.Image = Norraria.ilButtons.Images(2)
-        PBChanInfo.Image = Norraria.ilButtons.Images(4)
-        PBAddFav.Image = Norraria.ilButtons.Images(13)
-        PBNextPage.Image = Norraria.ilButtons.Images(3)
-        PBBack.Image = Norraria.ilButtons.Images(15)
+        PBPrevPage.Image = Norraria.ilButtons.Images(buttonsImage.LEFT)
+        PBChanInfo.Image = Norraria.ilButtons.Images(buttonsImage.INFO)
+        PBAddFav.Image = Norraria.ilButtons.Images(buttonsImage.ADDFAV)
+        PBNextPage.Image = Norraria.ilButtons.Images(buttonsImage.RIGHT)
+        PBBack.Image = Norraria.ilButtons.Images(buttonsImage.BACK)
         ResFav1.Image = Norraria.ilIconsRect.Images(5)
         ResPlay1.Image = Norraria.ilIconsSquare.Images(1)
 
@@ -279,17 +279,17 @@ Public Class ChanShow
 
         'Determine the meta data to be processed and set return collection
         Select Case data
-            ' Columns 3, 4 and 5 of a channel array are read for these three lists. Any other name
-            ' leaves type at 0.
+            ' The category, country and language columns of a channel array are read for these
+            ' three lists. Any other name leaves type at 0.
             Case "Categories"
                 retCollection = m_aCategories
-                type = 3
+                type = chanField.CATEGORY
             Case "Countries"
                 retCollection = m_aCountries
-                type = 4
+                type = chanField.COUNTRY
             Case "Languages"
                 retCollection = m_aLanguages
-                type = 5
+                type = chanField.LANGUAGE
         End Select
 
         'Clean up
@@ -297,7 +297,7 @@ Public Class ChanShow
         retCollection.Clear()
 
         'check unrequired values in data.
-        part2Array = New String(13) {}
+        part2Array = New String(CHANLIST_FIELDS) {}
         arraypart2 = False
 
         If m_aAllChannels.Count > 0 Then
@@ -669,9 +669,9 @@ Public Class ChanShow
                     End Select
                 Next
                 If isFavorite(chanID) = True Then
-                    PBAddFav.Image = Norraria.ilButtons.Images(14)
+                    PBAddFav.Image = Norraria.ilButtons.Images(buttonsImage.REMOVEFAV)
                 Else
-                    PBAddFav.Image = Norraria.ilButtons.Images(13)
+                    PBAddFav.Image = Norraria.ilButtons.Images(buttonsImage.ADDFAV)
                 End If
             End If
         Catch ex As Exception
@@ -856,7 +856,7 @@ Public Class ChanShow
         Dim ctrl As Control
         Dim testPanel As Panel
         i = 1
-        info = New String(13) {}
+        info = New String(CHANLIST_FIELDS) {}
 
         'Set pageinfo
         If m_aChannels.Count > 0 Then
@@ -885,12 +885,12 @@ Public Class ChanShow
                     ctrl.Visible = True
                     Select Case ctrl.Name
                         Case "ResItemLbl" & i
-                            ctrl.Text = info(1)
+                            ctrl.Text = info(chanField.NAME)
                         ' The ID label stays hidden, but its text is what the play, favourite and
                         ' info handlers read back.
                         Case "ResChanIDLbl" & i
                             ctrl.Visible = False
-                            ctrl.Text = info(0)
+                            ctrl.Text = info(chanField.ID)
 
                             If isFavorite(ctrl.Text) = True Then
                                 isFav = True
@@ -900,9 +900,9 @@ Public Class ChanShow
                             favImage = ctrl
                         Case "ResTagsLbl" & i
                             ctrl.Visible = False
-                            ctrl.Text = info(3)
+                            ctrl.Text = info(chanField.CATEGORY)
                         Case "ResDescLbl" & i
-                            ctrl.Text = info(3) & " | " & info(4) & " | " & info(5)
+                            ctrl.Text = info(chanField.CATEGORY) & " | " & info(chanField.COUNTRY) & " | " & info(chanField.LANGUAGE)
                         Case "ResPlay" & i
                     End Select
                 Next
@@ -946,7 +946,7 @@ Public Class ChanShow
             Case Else 'filter by all categories
                 m_aFilteredChannels.Clear()
                 For i = 1 To m_aAllChannels.Count
-                    If GetChannelinfo(i, 3, m_aAllChannels) = m_strLastCatLabel Then
+                    If GetChannelinfo(i, chanField.CATEGORY, m_aAllChannels) = m_strLastCatLabel Then
                         m_aFilteredChannels.Add(m_aAllChannels(i))
                     End If
                 Next
@@ -958,7 +958,7 @@ Public Class ChanShow
         If Not m_strLastLanLabel = "All Languages" Then
             m_aFilteredChannels.Clear()
             For i = 1 To m_aChannels.Count
-                If GetChannelinfo(i, 5, m_aChannels) = m_strLastLanLabel Then
+                If GetChannelinfo(i, chanField.LANGUAGE, m_aChannels) = m_strLastLanLabel Then
                     m_aFilteredChannels.Add(m_aChannels(i))
                 End If
             Next
@@ -969,7 +969,7 @@ Public Class ChanShow
         If Not m_strLastCouLabel = "All Countries" Then
             m_aFilteredChannels.Clear()
             For i = 1 To m_aChannels.Count
-                couFilter = GetChannelinfo(i, 4, m_aChannels)
+                couFilter = GetChannelinfo(i, chanField.COUNTRY, m_aChannels)
                 ' TrimEnd removes every trailing dot, just as the "..." was cut from the label, so
                 ' a country ending in a dot still matches its menu label.
                 couFilter = couFilter.TrimEnd(".")
@@ -1166,7 +1166,7 @@ Public Class ChanShow
 
         'Set Icon Filter Correctly
         If Not search = True Then
-            PBFilter.Image = Norraria.ilButtons.Images(11)
+            PBFilter.Image = Norraria.ilButtons.Images(buttonsImage.FILTEROFF)
         End If
 
     End Sub
@@ -1413,7 +1413,7 @@ Public Class ChanShow
 
             ' The index is used as a flag here; a result of 0 opens nothing.
             If idx Then
-                Dim info() As String = New String(13) {}
+                Dim info() As String = New String(CHANLIST_FIELDS) {}
                 info = m_aChannels(idx)
                 Dim ci As New ChanInfo
                 ci.Channel = info

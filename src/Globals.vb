@@ -256,7 +256,7 @@ Module Globals
         Dim i As Integer
         'The ID value (0) comes from our array!
         For i = 1 To list.Count
-            If (GetChannelinfo(i, 0, list) = cid) Then
+            If (GetChannelinfo(i, chanField.ID, list) = cid) Then
                 Return i
             End If
         Next
@@ -280,7 +280,7 @@ Module Globals
         cid = ""
         If m_aFavList.Count > 0 Then
             For i = 1 To m_aFavList.Count
-                cid = GetChannelinfo(i, 0, m_aFavList)
+                cid = GetChannelinfo(i, chanField.ID, m_aFavList)
                 If cid = id Then Return True
             Next
         End If
@@ -291,7 +291,7 @@ Module Globals
         Dim i As Integer
 
         For i = 1 To m_aAllChannels.Count
-            If id = GetChannelinfo(i, 0, m_aAllChannels) Then
+            If id = GetChannelinfo(i, chanField.ID, m_aAllChannels) Then
                 m_aFavList.Add(m_aAllChannels(i))
                 aServerRequest(reqType.ADDFAV, id)
                 Exit For
@@ -299,7 +299,7 @@ Module Globals
         Next
         Select Case response
             Case 0 ' OSD Window
-                Norraria.setOSD(4, GetChannelinfo(i, 1, m_aAllChannels) & " added to Favorites")
+                Norraria.setOSD(OSDtype.OSDmessage, GetChannelinfo(i, chanField.NAME, m_aAllChannels) & " added to Favorites")
             Case 1
 
             Case 2
@@ -318,9 +318,9 @@ Module Globals
             chan = GetChannelIndex(id, m_aAllChannels)
             Select Case response
                 Case 0 ' OSD Window
-                    Norraria.setOSD(4, GetChannelinfo(chan, 1, m_aAllChannels) & " removed from Favorites")
+                    Norraria.setOSD(OSDtype.OSDmessage, GetChannelinfo(chan, chanField.NAME, m_aAllChannels) & " removed from Favorites")
                 Case 1
-                    System.Windows.Forms.MessageBox.Show(GetChannelinfo(chan, 1, m_aAllChannels) & " removed from Favorites")
+                    System.Windows.Forms.MessageBox.Show(GetChannelinfo(chan, chanField.NAME, m_aAllChannels) & " removed from Favorites")
                 Case 2
 
                 Case Else
@@ -332,7 +332,7 @@ Module Globals
             ' Not a Favorite
             Select Case response
                 Case 0 ' OSD Window
-                    Norraria.setOSD(4, "Channel Was No Favorite")
+                    Norraria.setOSD(OSDtype.OSDmessage, "Channel Was No Favorite")
                 Case 1
                     System.Windows.Forms.MessageBox.Show("Channel Was No Favorite")
                 Case 2
@@ -1185,8 +1185,8 @@ Module Globals
     Public Sub UpdateRegistry(ByVal Mode As Integer)
         Select Case Mode
             Case 1  'Update to Registry the current Channel
-                If Not Norraria.presentChannel(1) = Nothing Then
-                    setRegistryValue("CurrentChannel", Norraria.presentChannel(1))
+                If Not Norraria.presentChannel(chanField.NAME) = Nothing Then
+                    setRegistryValue("CurrentChannel", Norraria.presentChannel(chanField.NAME))
                 End If
             Case 2  'Update to Registry an stopped mode
                 setRegistryValue("CurrentChannel", "Stopped")

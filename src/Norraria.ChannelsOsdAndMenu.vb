@@ -21,7 +21,7 @@ Partial Public Class Norraria
 				OtherAxWMP().settings.volume = volumeUp
 			End If
 
-			Me.setOSD(0, String.Empty)
+			Me.setOSD(OSDtype.OSDvolume, String.Empty)
 			m_nLastVolume = CurrentAxWMP.settings.volume
 		Catch ex As Exception
 		End Try
@@ -44,10 +44,10 @@ Partial Public Class Norraria
 				CurrentChannel = m_aChannels.Count
 			End If
 
-			Me.setOSD(1, String.Empty)
+			Me.setOSD(OSDtype.OSDlist, String.Empty)
 			Me.tmrPlay.Enabled = True
 		Else
-			Me.setOSD(3, "No channel list available")
+			Me.setOSD(OSDtype.OSDerror, "No channel list available")
 		End If
 
 	End Sub
@@ -71,10 +71,10 @@ Partial Public Class Norraria
 				End If
 			End If
 
-			Me.setOSD(1, String.Empty)
+			Me.setOSD(OSDtype.OSDlist, String.Empty)
 			Me.tmrPlay.Enabled = True
 		Else
-			Me.setOSD(3, "No channel list available")
+			Me.setOSD(OSDtype.OSDerror, "No channel list available")
 		End If
 
 	End Sub
@@ -113,7 +113,7 @@ Partial Public Class Norraria
 
 		If channel <> 0 Then
 
-			Dim pid As String = CStr(GetChannelinfo(channel, 0, m_aChannels))
+			Dim pid As String = CStr(GetChannelinfo(channel, chanField.ID, m_aChannels))
 
 			' A background launch of the channel that is already playing in the foreground only
 			' stops the other player, so the same stream is not opened twice.
@@ -127,7 +127,7 @@ Partial Public Class Norraria
 						connectChannel(pid, bg)
 
 					Case connStates.OFFLINE
-						Me.setOSD(3, "Currently offline, cannot connect")
+						Me.setOSD(OSDtype.OSDerror, "Currently offline, cannot connect")
 
 					' Any other connection state is ignored without a message.
 					Case Else
@@ -145,11 +145,11 @@ Partial Public Class Norraria
 		If m_aAllChannels.Count > 0 Then
 
 			If isFavorite(cid) Then
-				Me.PBAddRemoveFav.Image = ilButtons.Images(14)
-				Me.PBFAddRemoveFav.Image = ilButtons.Images(14)
+				Me.PBAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
+				Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
 			Else
-                Me.PBAddRemoveFav.Image = ilButtons.Images(13)
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(13)
+                Me.PBAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
             End If
             ' Framerate checking is stopped while a new stream connects.
             tmrFramerate.Enabled = False
@@ -506,10 +506,10 @@ Partial Public Class Norraria
         Dim form1 As ChanShow
 
         If m_aAllChannels.Count = 0 Then
-            setOSD(3, "No TV List available, trying to download it...")
+            setOSD(OSDtype.OSDerror, "No TV List available, trying to download it...")
             ' A return value of 0 counts as a successful download; any other value stops the list
             ' window from opening.
-            wait = checkChanlist(0)
+            wait = checkChanlist(chanlist.INIT)
             Select Case wait
                 Case 0
                     setOSD(OSDtype.OSDmessage, "Channels downloaded successfully")
@@ -540,12 +540,12 @@ Partial Public Class Norraria
             channelID = presentChannel(chanField.ID)
             If isFavorite(channelID) = True Then
                 removeFromFavorites(channelID, 0)
-                Me.PBAddRemoveFav.Image = ilButtons.Images(13)
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(13)
+                Me.PBAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
             Else
                 addToFavorites(channelID, 0)
-                Me.PBAddRemoveFav.Image = ilButtons.Images(14)
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(14)
+                Me.PBAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
             End If
         End If
 
@@ -658,13 +658,13 @@ Partial Public Class Norraria
         ' its URL is cleared.
         If Me.stopped = True Then
             ' Image 7 is shown while playing and image 8 while stopped, matching openMenu.
-            Me.PBDummyPlayStop.Image = ilButtons.Images(7)
+            Me.PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANSTOP)
             Launch_Channel(Me.futureChannel(chanField.ID), False)
         Else
             ' Stopping also tells the server to drop the queued channel and stops the timeout and
             ' animation timers, so no late "Connecting" or timeout message appears.
             CurrentAxWMP.Ctlcontrols.stop()
-            Me.PBDummyPlayStop.Image = ilButtons.Images(8)
+            Me.PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANPLAY)
             aServerRequest(reqType.CHANSTOP, presentChannel(chanField.ID))
             '' cancel framerate check, etc....
             tmrFramerate.Enabled = False
@@ -693,7 +693,7 @@ Partial Public Class Norraria
             ' Messages are allowed on purpose here, so this notice is not held back by one already
             ' on screen.
             m_bAllowOSDMessage = True
-            setOSD(3, "No channel list available")
+            setOSD(OSDtype.OSDerror, "No channel list available")
         End If
 
     End Sub
@@ -710,7 +710,7 @@ Partial Public Class Norraria
             setIndex(m_aFavList)
         Else
             m_bAllowOSDMessage = True
-            setOSD(3, "No Favorites added yet")
+            setOSD(OSDtype.OSDerror, "No Favorites added yet")
         End If
 
     End Sub
@@ -727,7 +727,7 @@ Partial Public Class Norraria
             setIndex(m_aFilteredChannels)
         Else
             m_bAllowOSDMessage = True
-            setOSD(3, "No filter selected")
+            setOSD(OSDtype.OSDerror, "No filter selected")
         End If
 
     End Sub
@@ -744,7 +744,7 @@ Partial Public Class Norraria
             setIndex(m_aChannelSearch)
         Else
             m_bAllowOSDMessage = True
-            setOSD(3, "Do a search first")
+            setOSD(OSDtype.OSDerror, "Do a search first")
         End If
 
     End Sub
@@ -802,9 +802,9 @@ Partial Public Class Norraria
             If m_bDummyBar = True Then
                 ' The play/stop icon follows the player's real state each time the bar opens.
                 If Me.CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsStopped Then
-                    Me.PBDummyPlayStop.Image = ilButtons.Images(8)
+                    Me.PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANPLAY)
                 Else
-                    Me.PBDummyPlayStop.Image = ilButtons.Images(7)
+                    Me.PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANSTOP)
                 End If
                 Me.pnlDummyBar.Visible = True
                 Me.pnlMenu.Visible = False
@@ -816,9 +816,9 @@ Partial Public Class Norraria
             End If
 
             If isFavorite(presentChannel(chanField.ID)) Then
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(14)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
             Else
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(13)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
             End If
 
             placeSelection()
@@ -968,7 +968,7 @@ Partial Public Class Norraria
             form10.Channel = CType(m_aAllChannels(1), String())
             form10.Show()
         Else
-            setOSD(3, "Sorry, no TV List Available")
+            setOSD(OSDtype.OSDerror, "Sorry, no TV List Available")
         End If
 
     End Sub
@@ -983,10 +983,10 @@ Partial Public Class Norraria
             channelID = presentChannel(chanField.ID)
             If isFavorite(channelID) = True Then
                 removeFromFavorites(channelID, 0)
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(13)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.ADDFAV)
             Else
                 addToFavorites(channelID, 0)
-                Me.PBFAddRemoveFav.Image = ilButtons.Images(14)
+                Me.PBFAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
             End If
             ' The favourites bar is reopened so that it shows the changed list.
             openFavs()

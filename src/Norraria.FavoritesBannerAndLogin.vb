@@ -43,7 +43,7 @@ Partial Public Class Norraria
 
             Dim cont As Integer = 0
             Dim favCTRL As Control
-            Dim strFav() As String = New String(13) {}
+            Dim strFav() As String = New String(CHANLIST_FIELDS) {}
 
             If m_aFavList.Count = 0 Then
                 pnlFavs.Height = PBBack.Height + lblNoFavs.Height + 10 + 8
@@ -158,8 +158,8 @@ Partial Public Class Norraria
     Private Sub playFav(ByVal cc As Integer)
         m_aChannels = copyCol(m_aFavList)
         m_strLastCategoryIndicator = "FAV"
-        Dim strID As String = GetChannelinfo(cc, 0, Globals.m_aChannels)
-        aServerRequest(12, strID)
+        Dim strID As String = GetChannelinfo(cc, chanField.ID, Globals.m_aChannels)
+        aServerRequest(reqType.PLAYFAV, strID)
         CurrentChannel = cc
         Launch_Channel(strID, True)
         closeFavs()
@@ -345,7 +345,7 @@ Partial Public Class Norraria
                 If Not (m_strResponseError = "") Then
                     errorMSG = m_strResponseError
                 Else
-                    If m_nConnState = 0 Then
+                    If m_nConnState = connStates.OFFLINE Then
                         errorMSG = "No data connection detected. Maybe WiFi is turned off."
                     Else
                         errorMSG = "Unknown Error"
@@ -470,7 +470,7 @@ Partial Public Class Norraria
         End If
 
         Dim res As Integer
-        res = serverRequest(0, "u=" & Uri.EscapeDataString(user) & "&p=" & pass)
+        res = serverRequest(reqType.LOGIN, "u=" & Uri.EscapeDataString(user) & "&p=" & pass)
 
         Select Case res
             Case 0

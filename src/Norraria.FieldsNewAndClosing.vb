@@ -64,8 +64,8 @@ Partial Public Class Norraria
     ''' An upper bound of 13 gives 14 slots, indices 0 to 13. The present and future arrays share
     ''' this size.
     ''' </summary>
-    Friend presentChannel(13) As String
-    Dim futureChannel(13) As String
+    Friend presentChannel(CHANLIST_FIELDS) As String
+    Dim futureChannel(CHANLIST_FIELDS) As String
 
     Dim bannerActive As Boolean = True
     Dim bannerPresentPos, bannerFuturePos As Integer
@@ -215,7 +215,7 @@ Partial Public Class Norraria
             UpdateRegistry(3)
             UpdateRegistry(2)
 
-            serverRequest(4, Nothing)
+            serverRequest(reqType.LOGOUT, Nothing)
             ' Playback stops only after settings are saved and the server request is made.
             CurrentAxWMP.Ctlcontrols.stop()
             ' Cleared before cancelling, so the next Closing skips this cleanup and goes straight

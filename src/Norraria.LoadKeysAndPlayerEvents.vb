@@ -428,7 +428,7 @@ Partial Public Class Norraria
                     ' Enter with no favourites shows a message and the system menu instead of an
                     ' empty favourites panel.
                     If m_aFavList.Count <= 0 Then
-                        setOSD(3, "No Favorites added yet")
+                        setOSD(OSDtype.OSDerror, "No Favorites added yet")
                         openSysMenu()
                     Else
                         openFavs()
@@ -491,26 +491,26 @@ Partial Public Class Norraria
         Application.DoEvents()
         ' Button images share indices across panels: 2 and 3 serve both the channel and favourite
         ' arrows, and 4 both info buttons.
-        PBVolumeUp.Image = ilButtons.Images(0)
-        PBVolumeDown.Image = ilButtons.Images(1)
-        PBDummyInfo.Image = ilButtons.Images(4)
-        PBChannelUp.Image = ilButtons.Images(2)
-        PBChannelDown.Image = ilButtons.Images(3)
-        PBDummyPlayStop.Image = ilButtons.Images(7)
-        PBChanList.Image = ilButtons.Images(10)
-        PBAddRemoveFav.Image = ilButtons.Images(14)
-        PBChanInfo.Image = ilButtons.Images(4)
-        PBSearch.Image = ilButtons.Images(16)
-        PBFullScreen.Image = ilButtons.Images(5)
-        PBShowProperties.Image = ilButtons.Images(9)
+        PBVolumeUp.Image = ilButtons.Images(buttonsImage.VOLUP)
+        PBVolumeDown.Image = ilButtons.Images(buttonsImage.VOLDOWN)
+        PBDummyInfo.Image = ilButtons.Images(buttonsImage.INFO)
+        PBChannelUp.Image = ilButtons.Images(buttonsImage.LEFT)
+        PBChannelDown.Image = ilButtons.Images(buttonsImage.RIGHT)
+        PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANSTOP)
+        PBChanList.Image = ilButtons.Images(buttonsImage.TVLIST)
+        PBAddRemoveFav.Image = ilButtons.Images(buttonsImage.REMOVEFAV)
+        PBChanInfo.Image = ilButtons.Images(buttonsImage.INFO)
+        PBSearch.Image = ilButtons.Images(buttonsImage.SEARCH)
+        PBFullScreen.Image = ilButtons.Images(buttonsImage.FULLSCREEN)
+        PBShowProperties.Image = ilButtons.Images(buttonsImage.THENORRARIA)
         PBFavBG0.Image = ilFavBG.Images(0)
         PBFavBG1.Image = ilFavBG.Images(0)
         PBFavBG2.Image = ilFavBG.Images(0)
         PBFavBG3.Image = ilFavBG.Images(0)
-        PBManage.Image = ilButtons.Images(22)
-        PBFavLeft.Image = ilButtons.Images(2)
-        PBFavRight.Image = ilButtons.Images(3)
-        PBBack.Image = ilButtons.Images(15)
+        PBManage.Image = ilButtons.Images(buttonsImage.MYFAVS)
+        PBFavLeft.Image = ilButtons.Images(buttonsImage.LEFT)
+        PBFavRight.Image = ilButtons.Images(buttonsImage.RIGHT)
+        PBBack.Image = ilButtons.Images(buttonsImage.BACK)
         pbListSelect1.Image = ilIconsRect.Images(0)
         pbListSelect2.Image = ilIconsRect.Images(2)
         pbListSelect3.Image = ilIconsRect.Images(1)
@@ -550,7 +550,7 @@ Partial Public Class Norraria
     Private Sub initChannels()
 
 
-        Dim nConnected As Integer = checkChanlist(0)
+        Dim nConnected As Integer = checkChanlist(chanlist.INIT)
 
 
         ' Favourites are loaded only when checkChanlist returns 0. Metadata and first play happen
@@ -567,22 +567,22 @@ Partial Public Class Norraria
     End Sub
 
     Private Sub initFavs()
-        serverRequest(18, Nothing)
+        serverRequest(reqType.DLFAVS, Nothing)
         setMiniIcon()
 
     End Sub
 
     Private Sub initLogin()
-        ' Only states 0, 3 and 2 are handled. Any other m_nConnState leaves the login panel as it
-        ' is.
+        ' Only OFFLINE, SERVERDOWN and ONLINE are handled. Any other m_nConnState leaves the login
+        ' panel as it is.
         Select Case m_nConnState
-            Case 0
+            Case connStates.OFFLINE
                 showLoginForm()
                 launchConnectivityError()
-            Case 3
+            Case connStates.SERVERDOWN
                 showLoginForm()
                 launch_Error("Can't reach theNorraria server." & vbCrLf & "Try again?", 2, False, True, "Connectivity")
-            Case 2
+            Case connStates.ONLINE
                 tbUser.Enabled = True
                 tbPass.Enabled = True
                 ' Auto-login is tried only when both a stored user and password are present.
@@ -610,7 +610,7 @@ Partial Public Class Norraria
 
     Private Sub initPlayFirst()
         If m_aAllChannels.Count > 0 Then
-            setOSD(4, "")
+            setOSD(OSDtype.OSDmessage, "")
             ' A stored id of "" or "0" means there is no last channel, so a random one is launched
             ' instead.
             If m_srtLastChanID <> "" And m_srtLastChanID <> "0" Then
@@ -629,7 +629,7 @@ Partial Public Class Norraria
             ' With no channels, m_bAppStarted is set here. Otherwise it is not touched in this
             ' method.
             m_bAppStarted = True
-            setOSD(3, "No Channels Available")
+            setOSD(OSDtype.OSDerror, "No Channels Available")
 
         End If
 
@@ -675,8 +675,8 @@ Partial Public Class Norraria
             tmrFramerate.Enabled = False
             Dim wmp As AxWMPLib.AxWindowsMediaPlayer = CType(sender, AxWMPLib.AxWindowsMediaPlayer)
             m_bAllowOSDMessage = True
-            setOSD(3, futureChannel(1) & " not broadcasting")
-            futureChannel(2) = ""
+            setOSD(OSDtype.OSDerror, futureChannel(chanField.NAME) & " not broadcasting")
+            futureChannel(chanField.URL) = ""
             tmrOSD2Animation.Enabled = False
             tmrTimeout.Enabled = False
             wmp.Ctlcontrols.stop()
@@ -684,10 +684,10 @@ Partial Public Class Norraria
             ' visible player is not playing either. Image 7 is the same play image set at startup.
             If CurrentAxWMP.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                 stopped = True
-                PBDummyPlayStop.Image = ilButtons.Images(7)
+                PBDummyPlayStop.Image = ilButtons.Images(buttonsImage.CHANSTOP)
             End If
             ' Request 15 reports the channel that failed, not the one still on screen.
-            aServerRequest(15, futureChannel(0))
+            aServerRequest(reqType.CHANSTOP, futureChannel(chanField.ID))
         End If
     End Sub
 
@@ -728,7 +728,7 @@ Partial Public Class Norraria
         ' refresh the OSD.
         If CurrentAxWMP.Name = wmp.Name Then
 
-            setOSD(3, "Error connecting, please play again")
+            setOSD(OSDtype.OSDerror, "Error connecting, please play again")
         End If
         autoOSDview()
     End Sub
@@ -768,9 +768,9 @@ Partial Public Class Norraria
             ' futureChannel holds the pending channel. Index 0 is the id, stored as the last
             ' channel and sent with request 15. Index 1 is the name shown in the OSD. Index 2 is
             ' cleared once the change completes or fails.
-            m_srtLastChanID = futureChannel(0)
+            m_srtLastChanID = futureChannel(chanField.ID)
             presentChannel = copyChan(futureChannel)
-            futureChannel(2) = ""
+            futureChannel(chanField.URL) = ""
             UpdateRegistry(1)
             UpdateRegistry(3)
             Application.DoEvents()
@@ -800,7 +800,7 @@ Partial Public Class Norraria
                 CurrentAxWMP.settings.volume = nVol
                 OtherAxWMP.settings.volume = nVol
             End If
-            setOSD(0, "")
+            setOSD(OSDtype.OSDvolume, "")
             ' The value is read back from the player, so m_nLastVolume matches what the player
             ' accepted.
             m_nLastVolume = CurrentAxWMP.settings.volume

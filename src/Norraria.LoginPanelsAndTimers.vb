@@ -92,7 +92,7 @@ Partial Public Class Norraria
             Exit Sub
         End If
         If Globals.validEmail(Me.tbMailLostPass.Text) Then
-            resp = Globals.serverRequest(11, Me.tbMailLostPass.Text & "&sm=0")
+            resp = Globals.serverRequest(reqType.PASSWORDRECOVERY, Me.tbMailLostPass.Text & "&sm=0")
             Select Case resp
                 Case 0      'OK from server
                     If Not Globals.m_strHint.Equals(String.Empty) Then
@@ -131,7 +131,7 @@ Partial Public Class Norraria
     Private Sub llSendMail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles llSendMail.Click
         Dim resp As Integer
         Dim additionalMessage As String
-        resp = Globals.serverRequest(11, Me.tbMailLostPass.Text & "&sm=1")
+        resp = Globals.serverRequest(reqType.PASSWORDRECOVERY, Me.tbMailLostPass.Text & "&sm=1")
         Select Case resp
             Case 0  'OK from server
                 additionalMessage = String.Format("A new password has been sent to your e-mail", Globals.m_strHint, vbNewLine)
@@ -166,7 +166,7 @@ Partial Public Class Norraria
         End If
 
         'Execute signIn
-        nResult = Globals.serverRequest(9, "u=" & Uri.EscapeDataString(Me.tbRUser.Text) & "&p=" & codedPass & "&e=" & Me.tbRMail.Text & "&a=" & strDOB & "&s=" & sex & "&c=" & Me.cbCountry.SelectedItem.ToString() & "&m=" & Me.cbMails.Checked.ToString)
+        nResult = Globals.serverRequest(reqType.REGISTER, "u=" & Uri.EscapeDataString(Me.tbRUser.Text) & "&p=" & codedPass & "&e=" & Me.tbRMail.Text & "&a=" & strDOB & "&s=" & sex & "&c=" & Me.cbCountry.SelectedItem.ToString() & "&m=" & Me.cbMails.Checked.ToString)
         Select Case nResult
             Case 0      ' OK from server!
                 Me.pnlSignUpForm.Visible = False
@@ -256,7 +256,7 @@ Partial Public Class Norraria
                     Me.frZeroCounter = 0
                 End If
                 autoOSDview()
-                If Me.futureChannel(2) = "" Then Me.tmrTimeout.Enabled = False
+                If Me.futureChannel(chanField.URL) = "" Then Me.tmrTimeout.Enabled = False
             Else
                 Me.lowFramerate = False
             End If
@@ -271,15 +271,15 @@ Partial Public Class Norraria
                 If Not Me.CurrentAxWMP.playState.Equals(WMPPlayState.wmppsPlaying) Then
                     Me.tmrFramerate.Enabled = False
                     Me.CurrentAxWMP.Ctlcontrols.stop()
-                    Me.PBDummyPlayStop.Image = Me.ilButtons.Images(8) 'bmp_play_up
+                    Me.PBDummyPlayStop.Image = Me.ilButtons.Images(buttonsImage.CHANPLAY) 'bmp_play_up
                     Me.stopped = True
                 Else
                     OtherAxWMP().Ctlcontrols.stop()
                 End If
                 Me.tmrOSD2Animation.Enabled = False
-                If Not (Me.futureChannel(2) = "" And Me.CurrentAxWMP.playState.Equals(WMPPlayState.wmppsPlaying)) Then 'Avoid display of timeout if we are in playing state and the next channel is not playing (initial playing)
-                    setOSD(3, Me.futureChannel(1) & " timed out")
-                    aServerRequest(15, Me.presentChannel(0))
+                If Not (Me.futureChannel(chanField.URL) = "" And Me.CurrentAxWMP.playState.Equals(WMPPlayState.wmppsPlaying)) Then 'Avoid display of timeout if we are in playing state and the next channel is not playing (initial playing)
+                    setOSD(OSDtype.OSDerror, Me.futureChannel(chanField.NAME) & " timed out")
+                    aServerRequest(reqType.CHANSTOP, Me.presentChannel(chanField.ID))
                 End If
                 Me.tmrTimeout.Enabled = False
                 Me.waitingCounter = 0
@@ -299,13 +299,13 @@ Partial Public Class Norraria
                 Me.trd3.Start()
             ElseIf m_aAllChannels.Count = 0 Then
                 Dim response As Integer
-                response = Globals.checkChanlist(0)
+                response = Globals.checkChanlist(chanlist.INIT)
                 Select Case response
                     Case 0
-                        setOSD(4, "Channels downloaded successfully")
+                        setOSD(OSDtype.OSDmessage, "Channels downloaded successfully")
                         initFavs()
                     Case Else
-                        setOSD(4, m_strResponseError)
+                        setOSD(OSDtype.OSDmessage, m_strResponseError)
                 End Select
             Else
                 Me.tmrCheckUpdates.Enabled = False
@@ -332,6 +332,6 @@ Partial Public Class Norraria
 
     End Sub
     Private Sub t_statRequest()
-        Globals.aServerRequest(6, Me.presentChannel(0))
+        Globals.aServerRequest(reqType.CHANVIEW, Me.presentChannel(chanField.ID))
     End Sub
 End Class
