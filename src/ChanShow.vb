@@ -272,9 +272,9 @@ Public Class ChanShow
     Public Function parseMetaData(ByVal data As String) As Collection
         Dim retCollection As Collection
         Dim retArray() As String
-        Dim part2Array() As String
+        Dim channel() As String
         Dim type As Integer
-        Dim arraypart2 As Boolean
+        Dim alreadyListed As Boolean
         Dim i, j As Integer
 
         'Determine the meta data to be processed and set return collection
@@ -297,27 +297,27 @@ Public Class ChanShow
         retCollection.Clear()
 
         'check unrequired values in data.
-        part2Array = New String(CHANLIST_FIELDS) {}
-        arraypart2 = False
+        channel = New String(CHANLIST_FIELDS) {}
+        alreadyListed = False
 
         If m_aAllChannels.Count > 0 Then
             For i = 1 To m_aAllChannels.Count
-                arraypart2 = False
-                part2Array = m_aAllChannels(i) 'get channel
+                alreadyListed = False
+                channel = m_aAllChannels(i) 'get channel
                 If retCollection.Count > 0 Then
                     For j = 1 To retCollection.Count
                         ' A linear scan keeps each value only once; the first channel holding a
                         ' value adds it.
-                        If part2Array(type) = retCollection(j) Then
+                        If channel(type) = retCollection(j) Then
                             'Not required
-                            arraypart2 = True
+                            alreadyListed = True
                             Exit For
                         End If
                     Next
                 End If
                 'the contents is required
-                If arraypart2 = False Then
-                    retCollection.Add(part2Array(type)) '--adds the required info to collection.
+                If alreadyListed = False Then
+                    retCollection.Add(channel(type)) '--adds the required info to collection.
                 End If
             Next
         End If
@@ -464,18 +464,18 @@ Public Class ChanShow
     End Sub
 
     Private Sub playPressed(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim pp As PictureBox = sender
+        Dim pressedPlay As PictureBox = sender
         Dim Index As Integer
-        Index = CType(pp.Name.Substring(pp.Name.Length - 1, 1), Integer)
+        Index = CType(pressedPlay.Name.Substring(pressedPlay.Name.Length - 1, 1), Integer)
         chanIndex = Index
         highlightresult2(1)
-        Dim pas As Panel = resPanels(Index)
+        Dim playPanel As Panel = resPanels(Index)
 
         ' Saved so fillWithAllChannels and showFavs can reopen the list on this page and panel.
         m_nTvListCurrPage = currPage
         m_nTvListChanIndex = chanIndex
 
-        For Each ctrl As Control In pas.Controls
+        For Each ctrl As Control In playPanel.Controls
             Dim ctrlName As String = ctrl.Name
             Select Case ctrlName
                 ' The channel number is worked out as in setPanelData: page 2, panel 4 at 5 per
@@ -661,8 +661,8 @@ Public Class ChanShow
                 Dim chanID As String = ""
 
                 For Each ctrl As Control In pickPanel.Controls
-                    Dim ctrlNAme As String = ctrl.Name
-                    Select Case ctrlNAme
+                    Dim ctrlName As String = ctrl.Name
+                    Select Case ctrlName
                         Case "ResChanIDLbl" & index
                             chanID = ctrl.Text
                             Exit For
@@ -1333,8 +1333,8 @@ Public Class ChanShow
         Dim chanID As String = ""
 
         For Each ctrl As Control In pickPanel.Controls
-            Dim ctrlNAme As String = ctrl.Name
-            Select Case ctrlNAme
+            Dim ctrlName As String = ctrl.Name
+            Select Case ctrlName
                 Case "ResChanIDLbl" & index
                     chanID = ctrl.Text
                     Exit For
@@ -1343,8 +1343,8 @@ Public Class ChanShow
         If Not isFavorite(chanID) = True Then
             addToFavorites(chanID, 2)
             For Each ctrl As Control In pickPanel.Controls
-                Dim ctrlNAme As String = ctrl.Name
-                Select Case ctrlNAme
+                Dim ctrlName As String = ctrl.Name
+                Select Case ctrlName
                     Case "ResFav" & index
                         Dim favImage As PictureBox = ctrl
                         favImage.Image = newImage
@@ -1357,8 +1357,8 @@ Public Class ChanShow
             highlightresult(pickPanel, 3)
             'Hide element.
             For Each ctrl As Control In pickPanel.Controls
-                Dim ctrlNAme As String = ctrl.Name
-                Select Case ctrlNAme
+                Dim ctrlName As String = ctrl.Name
+                Select Case ctrlName
                     Case "ResFav" & index
                         ctrl.Visible = False
                         Exit For
@@ -1401,8 +1401,8 @@ Public Class ChanShow
             Dim i As Integer = CInt(pickPanel.Name.Substring(pickPanel.Name.Length - 1, 1))
 
             For Each ctrl As Control In pickPanel.Controls
-                Dim ctrlNAme As String = ctrl.Name
-                Select Case ctrlNAme
+                Dim ctrlName As String = ctrl.Name
+                Select Case ctrlName
                     Case "ResChanIDLbl" & i
                         chanID = ctrl.Text
                         Exit For

@@ -108,7 +108,7 @@ Module Globals
     Private Const m_strGeoLocURL As String = "http://gd.geobytes.com/gd?after=-1&variables=GeobytesInternet,GeobytesTimezone"
     Private Const m_strGeoLocURLIP As String = "http://api.hostip.info/country.php"
     Private Const m_strInternetReachableURL As String = "http://m.google.com"
-    Public m_srtLastChanID As String
+    Public m_strLastChanID As String
     Public m_strMail As String
     Private m_strVer As String()
     Private m_strNewVer As String()
@@ -182,7 +182,7 @@ Module Globals
 
     Public Sub initFromRegistry()
         Try
-            m_srtLastChanID = getRegistryValue(m_strRegSoftware, "LastChanID")
+            m_strLastChanID = getRegistryValue(m_strRegSoftware, "LastChanID")
             m_nLastVolume = getRegistryValue(m_strRegSoftware, "LastVolume")
             m_strUser = getRegistryValue(m_strRegSoftware, "User")
             m_strPass = getRegistryValue(m_strRegSoftware, "Pass")
@@ -195,8 +195,8 @@ Module Globals
             If m_nLastVolume < 0 Then
                 m_nLastVolume = 75
             End If
-            If m_srtLastChanID <= 0 Then
-                m_srtLastChanID = 0
+            If m_strLastChanID <= 0 Then
+                m_strLastChanID = 0
                 m_bRandomStart = True
             End If
         Catch ex As Exception
@@ -1192,7 +1192,7 @@ Module Globals
                 setRegistryValue("CurrentChannel", "Stopped")
             Case 3  'Update to Registry LastChanId and LastVolume
                 If Not m_bRandomStart Then
-                    setRegistryValue("LastChanID", m_srtLastChanID)
+                    setRegistryValue("LastChanID", m_strLastChanID)
                 Else
                     setRegistryValue("LastChanID", "0")
                 End If

@@ -499,11 +499,11 @@ Partial Public Class Norraria
 
         selMenuItem = 0
         placeSelection()
-        Dim rv As Boolean = True
+        Dim openList As Boolean = True
         closeMenu()
 
         Dim wait As Integer
-        Dim form1 As ChanShow
+        Dim tvListForm As ChanShow
 
         If m_aAllChannels.Count = 0 Then
             setOSD(OSDtype.OSDerror, "No TV List available, trying to download it...")
@@ -515,15 +515,15 @@ Partial Public Class Norraria
                     setOSD(OSDtype.OSDmessage, "Channels downloaded successfully")
                     initFavs()
                 Case Else
-                    rv = False
+                    openList = False
                     setOSD(OSDtype.OSDmessage, "No connection available")
             End Select
         End If
 
-        If rv = True Then
-            form1 = New ChanShow()
-            form1.Text = "TV List"
-            form1.Show()
+        If openList = True Then
+            tvListForm = New ChanShow()
+            tvListForm.Text = "TV List"
+            tvListForm.Show()
         End If
 
     End Sub
@@ -568,10 +568,10 @@ Partial Public Class Norraria
         placeSelection()
         closeMenu()
 
-        Dim form2 As New ChanShow()
-        form2.Text = "Search"
-        form2.search = True
-        form2.Show()
+        Dim searchForm As New ChanShow()
+        searchForm.Text = "Search"
+        searchForm.search = True
+        searchForm.Show()
 
     End Sub
 
@@ -594,8 +594,8 @@ Partial Public Class Norraria
         selMenuItem = 5
         placeSelection()
         closeMenu()
-        Dim form9 As New ChanNews()
-        form9.Show()
+        Dim newsForm As New ChanNews()
+        newsForm.Show()
 
     End Sub
 
@@ -957,16 +957,16 @@ Partial Public Class Norraria
 
     Private Sub ShowChanInfo()
 
-        Dim form10 As New ChanInfo()
+        Dim infoForm As New ChanInfo()
 
         ' The future channel still holds the name after a foreground launch, since only its URL is
         ' cleared. Otherwise the first entry of the 1-based full list is shown.
         If Me.futureChannel(chanField.NAME) <> Nothing Then
-            form10.Channel = Me.futureChannel
-            form10.Show()
+            infoForm.Channel = Me.futureChannel
+            infoForm.Show()
         ElseIf m_aAllChannels.Count > 0 Then
-            form10.Channel = CType(m_aAllChannels(1), String())
-            form10.Show()
+            infoForm.Channel = CType(m_aAllChannels(1), String())
+            infoForm.Show()
         Else
             setOSD(OSDtype.OSDerror, "Sorry, no TV List Available")
         End If
@@ -1001,9 +1001,9 @@ Partial Public Class Norraria
 
         closeFavs()
 
-        Dim form8 As New ChanShow()
-        form8.myFavs = True
-        form8.Show()
+        Dim favsForm As New ChanShow()
+        favsForm.myFavs = True
+        favsForm.Show()
 
     End Sub
 

@@ -340,7 +340,7 @@ Partial Public Class Norraria
             Else
                 'if it's not login and no error returned then internet prob.
 
-                Dim Errnum As Integer = 2
+                Dim errorLines As Integer = 2
                 Dim errorMSG As String
                 If Not (m_strResponseError = "") Then
                     errorMSG = m_strResponseError
@@ -349,13 +349,13 @@ Partial Public Class Norraria
                         errorMSG = "No data connection detected. Maybe WiFi is turned off."
                     Else
                         errorMSG = "Unknown Error"
-                        Errnum = 1
+                        errorLines = 1
                     End If
                 End If
 
                 bLogin.Enabled = False
                 bRegister.Enabled = False
-                launch_Error(errorMSG, Errnum, True, False, "Connectivity")
+                launch_Error(errorMSG, errorLines, True, False, "Connectivity")
                 bLogin.Enabled = True
                 bLogin.Text = "Login"
             End If
@@ -462,11 +462,11 @@ Partial Public Class Norraria
             m_strPass = ""
         End If
 
-        While Not m_bTrd5End
+        While Not m_bLocalizationEnd
             Application.DoEvents()
         End While
-        If Not IsNothing(trd5) Then
-            trd5.Abort()
+        If Not IsNothing(localizationThread) Then
+            localizationThread.Abort()
         End If
 
         Dim res As Integer

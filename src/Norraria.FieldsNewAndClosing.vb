@@ -111,12 +111,12 @@ Partial Public Class Norraria
     Public WithEvents bluetoothWatcher As SystemState = Nothing
 
     Dim trd1 As Thread = Nothing
-    Dim trd2 As Thread = Nothing
-    Dim trd3 As Thread = Nothing
-    Dim trd4 As Thread = Nothing
-    Dim trd5 As Thread = Nothing
+    Dim networkThread As Thread = Nothing
+    Dim versionThread As Thread = Nothing
+    Dim statsThread As Thread = Nothing
+    Dim localizationThread As Thread = Nothing
 
-    Dim m_bTrd5End As Boolean = False
+    Dim m_bLocalizationEnd As Boolean = False
 
     Dim starterform As Starter
 
@@ -193,20 +193,20 @@ Partial Public Class Norraria
                     trd1.Abort()
                 End If
 
-                If (trd2 IsNot Nothing) Then
-                    trd2.Abort()
+                If (networkThread IsNot Nothing) Then
+                    networkThread.Abort()
                 End If
 
-                If (trd3 IsNot Nothing) Then
-                    trd3.Abort()
+                If (versionThread IsNot Nothing) Then
+                    versionThread.Abort()
                 End If
 
-                If (trd4 IsNot Nothing) Then
-                    trd4.Abort()
+                If (statsThread IsNot Nothing) Then
+                    statsThread.Abort()
                 End If
 
-                If (trd5 IsNot Nothing) Then
-                    trd5.Abort()
+                If (localizationThread IsNot Nothing) Then
+                    localizationThread.Abort()
                 End If
             Catch ex As Exception
 

@@ -20,12 +20,12 @@ Partial Public Class Norraria
 
         ' Both threads are background threads, so they do not keep the process alive after the
         ' form closes.
-        trd2 = New Thread(AddressOf t_CheckNetworkState)
-        trd2.IsBackground = True
-        trd2.Start()
-        trd5 = New Thread(AddressOf t_initLocalization)
-        trd5.IsBackground = True
-        trd5.Start()
+        networkThread = New Thread(AddressOf t_CheckNetworkState)
+        networkThread.IsBackground = True
+        networkThread.Start()
+        localizationThread = New Thread(AddressOf t_initLocalization)
+        localizationThread.IsBackground = True
+        localizationThread.Start()
         setImages()
         favButtonsTB(0) = tbFav0
         favButtonsTB(1) = tbFav1
@@ -613,8 +613,8 @@ Partial Public Class Norraria
             setOSD(OSDtype.OSDmessage, "")
             ' A stored id of "" or "0" means there is no last channel, so a random one is launched
             ' instead.
-            If m_srtLastChanID <> "" And m_srtLastChanID <> "0" Then
-                Launch_Channel(m_srtLastChanID, False)
+            If m_strLastChanID <> "" And m_strLastChanID <> "0" Then
+                Launch_Channel(m_strLastChanID, False)
             Else
                 Dim r As Random = New Random
                 ' Random.Next excludes its upper bound, so with 10 channels the pick is 1 to 9.
@@ -641,7 +641,7 @@ Partial Public Class Norraria
 
     Private Sub t_initLocalization()
         getLocalization()
-        m_bTrd5End = True
+        m_bLocalizationEnd = True
     End Sub
 
     Private Sub cleanVolatile()
@@ -768,7 +768,7 @@ Partial Public Class Norraria
             ' futureChannel holds the pending channel. Index 0 is the id, stored as the last
             ' channel and sent with request 15. Index 1 is the name shown in the OSD. Index 2 is
             ' cleared once the change completes or fails.
-            m_srtLastChanID = futureChannel(chanField.ID)
+            m_strLastChanID = futureChannel(chanField.ID)
             presentChannel = copyChan(futureChannel)
             futureChannel(chanField.URL) = ""
             UpdateRegistry(1)

@@ -294,9 +294,9 @@ Partial Public Class Norraria
             If Not Me.pnlLoginRegister.Visible And Not m_bVersionChecked Then
                 m_bVersionChecked = True
 
-                Me.trd3 = New Thread(AddressOf Globals.checkVersion)
-                Me.trd3.IsBackground = True
-                Me.trd3.Start()
+                Me.versionThread = New Thread(AddressOf Globals.checkVersion)
+                Me.versionThread.IsBackground = True
+                Me.versionThread.Start()
             ElseIf m_aAllChannels.Count = 0 Then
                 Dim response As Integer
                 response = Globals.checkChanlist(chanlist.INIT)
@@ -315,9 +315,9 @@ Partial Public Class Norraria
     Private Sub tmrStats_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStats.Tick
         Try
             If Me.CurrentAxWMP.playState = 3 Then
-                Me.trd4 = New Thread(AddressOf t_statRequest)
-                Me.trd4.IsBackground = True
-                Me.trd4.Start()
+                Me.statsThread = New Thread(AddressOf t_statRequest)
+                Me.statsThread.IsBackground = True
+                Me.statsThread.Start()
             End If
         Catch ex As Exception
 

@@ -107,7 +107,7 @@ Partial Public Class Jobs
         Assert.IsTrue(bye.Loading3.Visible)
         Assert.AreEqual("Bye, Bye...", bye.Loading3.Text)
         Assert.AreEqual("Stopped", Stored("CurrentChannel"))
-        Assert.AreEqual(Globals.m_srtLastChanID, Stored("LastChanID"))
+        Assert.AreEqual(Globals.m_strLastChanID, Stored("LastChanID"))
         Assert.AreEqual(Globals.m_nLastVolume.ToString(), Stored("LastVolume"))
         StringAssert.Contains("ac=lout", ServerLog())
         Assert.AreEqual(WMPLib.WMPPlayState.wmppsStopped, w.CurrentAxWMP.playState)
