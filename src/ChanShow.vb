@@ -1119,7 +1119,7 @@ Public Class ChanShow
 
         setPanelData()
 
-        ResTitle.Text = "All Channels (" & CInt(m_aChannels.Count) & ")"
+        ResTitle.Text = "All Channels (" & m_aChannels.Count & ")"
         m_strLastCategoryIndicator = "ALL"
         Try
             Dim pick As Panel = resPanels(chanIndex)

@@ -219,7 +219,7 @@ Module Globals
                 line = r.ReadLine()
                 elements = line.Split(CChar("|"))
                 'Ninth field is the channel type. Only "W" type channels get into the list
-                If elements(CInt(chanField.TYPE)) = "W" Then
+                If elements(chanField.TYPE) = "W" Then
 
                     m_aAllChannels.Add(elements)
 
@@ -809,13 +809,12 @@ Module Globals
 
                             ' Empty the array
                             m_aFavList.Clear()
-                            Dim chan(CHANLIST_FIELDS) As String
                             ' Go through the list adding every fav to the collection
                             Dim i, j As Integer
                             For i = 2 To login.Length - 1
                                 j = GetChannelIndex(login(i), m_aAllChannels)
                                 If j <> 0 Then
-                                    m_aFavList.Add(m_aAllChannels(GetChannelIndex(login(i), m_aAllChannels)))
+                                    m_aFavList.Add(m_aAllChannels(j))
                                 End If
                             Next
                             Return 0
@@ -952,7 +951,7 @@ Module Globals
                 myRequestState.Request = CType(request, HttpWebRequest)
                 myRequestState.Type = type
                 ' Start the asynchronous request.
-                Dim asRes As IAsyncResult = (request.BeginGetResponse(New AsyncCallback(AddressOf ServerResponse), myRequestState))
+                request.BeginGetResponse(New AsyncCallback(AddressOf ServerResponse), myRequestState)
 
             Catch ex As Exception
 
