@@ -390,12 +390,7 @@ Public Class ChanInfo
                     Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid))
                 End If
             Case Else
-                Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'><head><meta http-equiv='Content-Type' " & _
-                                    "content='text/html; charset=utf-8' /><title>theNorraria</title><style type='text/css'>" & _
-                                    "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-                                    "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>No connection available" & _
-                                    "</small><p>We could not reach the Internet. Please check that you have a" & _
-                                    " data connection available (3G, HDSPA...) or WiFi turned on.</p></td></tr></table></body></html>"
+                Browser.DocumentText = m_strNoConnection
 
         End Select
     End Sub
@@ -432,19 +427,9 @@ Public Class ChanInfo
                     Case connStates.ONLINE
                         Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid))
                     Case connStates.SERVERDOWN
-                        Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'><head><meta http-equiv='Content-Type' " & _
-                                        "content='text/html; charset=utf-8' /><title>theNorraria</title><style type='text/css'>" & _
-                                        "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-                                        "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>No connection available" & _
-                                        "</small><p>We could not reach the Internet. Please check that you have a" & _
-                                        " data connection available (3G, HDSPA...) or WiFi turned on.</p></td></tr></table></body></html>"
+                        Browser.DocumentText = m_strNoConnection
                     Case Else
-                        Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'><head><meta http-equiv='Content-Type' " & _
-                                            "content='text/html; charset=utf-8' /><title>theNorraria</title><style type='text/css'>" & _
-                                            "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-                                            "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>No connection available" & _
-                                            "</small><p>We could not reach the Internet. Please check that you have a" & _
-                                            " data connection available (3G, HDSPA...) or WiFi turned on.</p></td></tr></table></body></html>"
+                        Browser.DocumentText = m_strNoConnection
 
                 End Select
             End If

@@ -80,24 +80,16 @@ Public Class ChanNews
             Select Case index
                 Case 0
                     lBrowser.Text = "Contact theNorraria"
-                    Browser.Url = New System.Uri("http://www.mobiletv.example/mobile-contact/")
+                    Browser.Url = New System.Uri(m_strServerContactURL)
                 Case 1
                     lBrowser.Text = "News"
-                    Browser.Url = New System.Uri("http://www.mobiletv.example/mobile-news")
+                    Browser.Url = New System.Uri(m_strServerNewsURL)
                 Case 2
                     lBrowser.Text = "Help"
-                    Browser.Url = New System.Uri("http://www.mobiletv.example/mobile-help")
+                    Browser.Url = New System.Uri(m_strServerHelpURL)
             End Select
         Else
-            Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'>" & _
-            "<head><meta http-equiv='Content-Type' content='text/html; charset=utf-8' />" & _
-            "<title>theNorraria</title><style type='text/css'>" & _
-            "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-            "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white" & _
-            " cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>" & _
-            "No connection available</small><p>We could not reach the Internet." & _
-            " Please check that you have a data connection available (3G, HDSPA...)" & _
-            " or WiFi turned on.</p></td></tr></table></body></html>"
+            Browser.DocumentText = m_strNoConnection
         End If
     End Sub
 
@@ -108,15 +100,7 @@ Public Class ChanNews
             If m_nConnState <> connStates.OFFLINE Then
                 openURL(1)
             Else
-                Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'>" & _
-                "<head><meta http-equiv='Content-Type' content='text/html; charset=utf-8' />" & _
-                "<title>theNorraria</title><style type='text/css'>" & _
-                "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-                "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white" & _
-                " cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>" & _
-                "No connection available</small><p>We could not reach the Internet." & _
-                " Please check that you have a data connection available (3G, HDSPA...)" & _
-                " or WiFi turned on.</p></td></tr></table></body></html>"
+                Browser.DocumentText = m_strNoConnection
             End If
         Catch ex As Exception
 
@@ -129,15 +113,7 @@ Public Class ChanNews
             If Not Browser.IsBusy Then
                 LaunchWebTimer2.Enabled = False
                 If m_nConnState = connStates.OFFLINE Then
-                    Browser.DocumentText = "<html xmlns='http://www.w3.org/1999/xhtml'>" & _
-                       "<head><meta http-equiv='Content-Type' content='text/html; charset=utf-8' />" & _
-                       "<title>theNorraria</title><style type='text/css'>" & _
-                       "body {background-color:#FFFFFF;color:#333333;font-family: Tahoma}</style></head>" & _
-                       "<body><table width=100% height=100% border=2 bordercolor=#EDA514 bgcolor=white" & _
-                       " cellpadding=0 cellspacing=0><tr><td><b>Error Connecting</b><br><small>" & _
-                       "No connection available</small><p>We could not reach the Internet." & _
-                       " Please check that you have a data connection available (3G, HDSPA...)" & _
-                       " or WiFi turned on.</p></td></tr></table></body></html>"
+                    Browser.DocumentText = m_strNoConnection
                 End If
             End If
         Catch ex As Exception
