@@ -159,8 +159,8 @@ Public Class ChanNews
     End Sub
 
     Public Sub placeSelection()
-        Dim topleft As Integer = 3
-        Dim topright As Integer = -3
+        Dim offsetX As Integer = 3
+        Dim offsetY As Integer = -3
         Dim button As PictureBox = Nothing
 
         Select Case m_nSelMenuItem
@@ -179,7 +179,7 @@ Public Class ChanNews
 
         End Select
 
-        PBSelection.Location = New Point(button.Location.X + topleft, button.Location.Y + topright)
+        PBSelection.Location = New Point(button.Location.X + offsetX, button.Location.Y + offsetY)
         PBSelection.Visible = True
         PBSelection.SendToBack()
     End Sub
@@ -267,7 +267,7 @@ Public Class ChanNews
                 If isBTAvailable() Then
                     Dim Process As New System.Diagnostics.Process()
                     Dim command As String = "\Windows\Beam.exe"
-                    Dim arguments As String = m_strAppDir & "\theNorraria.exe"
+                    Dim arguments As String = m_strAttachFile
 
                     Process.StartInfo = New System.Diagnostics.ProcessStartInfo(command, arguments)
                     Process.StartInfo.UseShellExecute = False
@@ -292,7 +292,7 @@ Public Class ChanNews
                                         " and get the next killer app.")
                                 aServerRequest(reqType.SPREAD, "sms")
                             Catch ex As Exception
-                                showMessage("Error sending message" & vbCrLf & ex.Message.ToString, "Error", 1)
+                                showMessage("Error sending message" & vbCrLf & ex.Message, "Error", 1)
                             End Try
                         Else
                             showMessage("No cell network detected", "Error", 1)

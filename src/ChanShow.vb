@@ -46,7 +46,7 @@ Public Class ChanShow
                     Case 0 'channel list
                         Dim pick As Panel = resPanels(chanIndex)
                         unSelect()
-                        highlightresult2(0)
+                        highlightSelection(0)
                         nextPage()
                     Case 1 'list menu
                         ' Menu positions run 0 to 5, matching the six buttons from left to right
@@ -65,7 +65,7 @@ Public Class ChanShow
                 Select Case selState
                     Case 0 'channel list
                         unSelect()
-                        highlightresult2(0)
+                        highlightSelection(0)
                         prevpage()
                     Case 1 'list menu
                         If selMenuItem > 0 Then
@@ -141,7 +141,7 @@ Public Class ChanShow
                             play.Name = "pb" & seleIndex
                             playPressed(play, Nothing)
                         Else
-                            highlightresult2(1)
+                            highlightSelection(1)
                         End If
                     Case 1 'list menu
                         Select Case selMenuItem
@@ -433,7 +433,7 @@ Public Class ChanShow
     End Sub
 
     Private Sub ResPanel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResPanel1.Click
-        pHandler2(sender, e)
+        panelPressed(sender, e)
     End Sub
 
     Private Sub ResPlay1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResPlay1.Click
@@ -443,7 +443,7 @@ Public Class ChanShow
     ''' <summary>
     ''' Tapping a panel moves the cursor there and selects it in one step, leaving the menu bar.
     ''' </summary>
-    Private Sub pHandler2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub panelPressed(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim pressedPanel As Panel = sender
         Dim Index As Integer
 
@@ -453,7 +453,7 @@ Public Class ChanShow
         ' builds it ("ResPanel" & id). This relies on panel numbers staying one digit.
         Index = CType(pressedPanel.Name.Substring(pressedPanel.Name.Length - 1, 1), Integer)
         chanIndex = Index
-        highlightresult2(1)
+        highlightSelection(1)
         PBSelection.Visible = False
         pressedPanel.Focus()
         selState = 0
@@ -468,7 +468,7 @@ Public Class ChanShow
         Dim Index As Integer
         Index = CType(pressedPlay.Name.Substring(pressedPlay.Name.Length - 1, 1), Integer)
         chanIndex = Index
-        highlightresult2(1)
+        highlightSelection(1)
         Dim playPanel As Panel = resPanels(Index)
 
         ' Saved so fillWithAllChannels and showFavs can reopen the list on this page and panel.
@@ -584,7 +584,7 @@ Public Class ChanShow
         p.Top = master.Top
         p.Left = master.Left
         p.Anchor = master.Anchor
-        AddHandler p.Click, AddressOf pHandler2
+        AddHandler p.Click, AddressOf panelPressed
 
         For Each ctrl As Control In master.Controls
             Select Case ctrl.GetType.ToString
@@ -685,8 +685,8 @@ Public Class ChanShow
 
             ' The bar sits 3 pixels right of and 3 pixels above the chosen button; for PBFilter at
             ' (2, 6) that is (5, 3).
-            Dim supX = 3
-            Dim supY = -3
+            Dim offsetX = 3
+            Dim offsetY = -3
             Dim menuButton As PictureBox
 
             Select Case selMenuItem
@@ -704,7 +704,7 @@ Public Class ChanShow
                     menuButton = PBBack
             End Select
 
-            PBSelection.Location = New Point(menuButton.Location.X + supX, menuButton.Location.Y + supY)
+            PBSelection.Location = New Point(menuButton.Location.X + offsetX, menuButton.Location.Y + offsetY)
             PBSelection.Visible = True
             PBSelection.BringToFront()
 
@@ -772,7 +772,7 @@ Public Class ChanShow
 
     End Sub
 
-    Public Sub highlightresult2(ByVal mode As Integer)
+    Public Sub highlightSelection(ByVal mode As Integer)
         'highlights current selection and assures only one seleccion in place.
         Select Case mode
             Case 0
@@ -1397,7 +1397,7 @@ Public Class ChanShow
         If m_aChannels.Count > 0 Then
             Dim pickPanel As Panel = resPanels(index)
             Dim chanID As String = ""
-            ' Uses the same last-character rule as pHandler2.
+            ' Uses the same last-character rule as panelPressed.
             Dim i As Integer = CInt(pickPanel.Name.Substring(pickPanel.Name.Length - 1, 1))
 
             For Each ctrl As Control In pickPanel.Controls
@@ -1426,7 +1426,7 @@ Public Class ChanShow
         selMenuItem = 3
         placeSelection()
         unSelect()
-        highlightresult2(0)
+        highlightSelection(0)
 
         prevpage()
         placeSelection()
@@ -1436,7 +1436,7 @@ Public Class ChanShow
         selMenuItem = 4
         placeSelection()
         unSelect()
-        highlightresult2(0)
+        highlightSelection(0)
 
         nextPage()
         placeSelection()

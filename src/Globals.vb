@@ -121,7 +121,7 @@ Module Globals
     Public m_aLanguages As New Collection    'language list
     Public m_aCountries As New Collection
     Public m_strAppDir As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetModules()(0).FullyQualifiedName)
-    Public m_strFicAttach As String = m_strAppDir & "\theNorraria.exe"
+    Public m_strAttachFile As String = m_strAppDir & "\theNorraria.exe"
     Public m_strTheNorrariaUpdateFile As String = m_strAppDir & "\theNorrariap.upd"
     Public m_strTheNorrariaTempFile As String = m_strAppDir & "\theNorrariap.tmp"
     Public m_strRegSoftware As String = "Software\theNorraria"
@@ -164,7 +164,7 @@ Module Globals
         If source.Count > 0 Then
             Dim i As Integer
             For i = 1 To source.Count
-                copyCol.Add((source.Item(i)))
+                copyCol.Add(source.Item(i))
             Next i
         End If
     End Function
@@ -609,14 +609,14 @@ Module Globals
                 data = reader.ReadToEnd()
 
                 index = data.IndexOf("Internet")
-                If (data.Substring((index + 9), 1) = """" And data.Substring((index + 12), 1) = """") Then
-                    m_strIPCountry = data.Substring((index + 10), 2)
+                If (data.Substring(index + 9, 1) = """" And data.Substring(index + 12, 1) = """") Then
+                    m_strIPCountry = data.Substring(index + 10, 2)
                 End If
 
                 index = data.IndexOf("Timezone")
                 If (data.Length > ((index + 16) + 1)) Then
-                    If (data.Substring((index + 9), 1) = """" And data.Substring((index + 16), 1) = """") Then
-                        m_strTimeZone = data.Substring((index + 10), 6)
+                    If (data.Substring(index + 9, 1) = """" And data.Substring(index + 16, 1) = """") Then
+                        m_strTimeZone = data.Substring(index + 10, 6)
                     End If
                 End If
 
@@ -638,32 +638,32 @@ Module Globals
         Dim srvReq As String = vbNullString
         Dim meStr As String = vbNullString
         Dim currTime As String = localEpoch() + m_lSDTimeOffset
-        Dim sdParams As String = (("&sid=" + m_strSid) + "&tst=" + currTime)
+        Dim sdParams As String = "&sid=" + m_strSid + "&tst=" + currTime
         Select Case type
             Case reqType.LOGIN
-                meStr = (("&pl=" + [Environment].OSVersion.Platform.ToString() + "&gc=" + m_strIPCountry + "&gtz=" + m_strTimeZone + "&i=" + [Environment].OSVersion.Version.ToString + "|" + [Environment].Version.ToString))
-                srvReq = (("ac=lin&" + param + "&tst=" + currTime) + meStr)
+                meStr = "&pl=" + [Environment].OSVersion.Platform.ToString() + "&gc=" + m_strIPCountry + "&gtz=" + m_strTimeZone + "&i=" + [Environment].OSVersion.Version.ToString + "|" + [Environment].Version.ToString
+                srvReq = "ac=lin&" + param + "&tst=" + currTime + meStr
 
             Case reqType.REGISTER
-                srvReq = (("ac=reg&" + param + "&tst=" + currTime))
+                srvReq = "ac=reg&" + param + "&tst=" + currTime
 
             Case reqType.LOGOUT
-                srvReq = ("ac=lout" + sdParams)
+                srvReq = "ac=lout" + sdParams
 
             Case reqType.DLFAVS
-                srvReq = ("ac=lfav&i=0" + sdParams)
+                srvReq = "ac=lfav&i=0" + sdParams
 
             Case reqType.PASSWORDRECOVERY
-                srvReq = (("ac=sp&c=pr&e=" + param))
+                srvReq = "ac=sp&c=pr&e=" + param
 
             Case reqType.SENDCOMMENT
-                srvReq = (("ac=ppos" + param + sdParams))
+                srvReq = "ac=ppos" + param + sdParams
 
             Case reqType.GETCHANNELS
-                srvReq = ("ac=cg" + sdParams)
+                srvReq = "ac=cg" + sdParams
 
             Case reqType.CHANGEDATA
-                srvReq = (("ac=cd" + param + sdParams))
+                srvReq = "ac=cd" + param + sdParams
 
         End Select
 
@@ -675,7 +675,7 @@ Module Globals
             Dim reader As StreamReader = Nothing
             Dim content As String = Nothing
             Try
-                request = CType(WebRequest.Create(New Uri((m_strServerDoURL + srvReq))), HttpWebRequest)
+                request = CType(WebRequest.Create(New Uri(m_strServerDoURL + srvReq)), HttpWebRequest)
                 request.Timeout = 30000
                 request.Method = "GET"
 
@@ -905,33 +905,33 @@ Module Globals
     Public Function aServerRequest(ByVal type As Integer, ByVal param As String) As Integer
         Dim srvReq As String = vbNullString
         Dim currTime As String = localEpoch() + m_lSDTimeOffset
-        Dim sdParams As String = (("&sid=" + m_strSid) + "&tst=" + currTime)
+        Dim sdParams As String = "&sid=" + m_strSid + "&tst=" + currTime
         Select Case type
             Case reqType.LOGOUT
-                srvReq = ("ac=lout" + sdParams)
+                srvReq = "ac=lout" + sdParams
 
             Case reqType.ADDFAV
-                srvReq = (("ac=cfav&i=" + param + sdParams))
+                srvReq = "ac=cfav&i=" + param + sdParams
 
             Case reqType.REMFAV
-                srvReq = (("ac=crfav&i=" + param + sdParams))
+                srvReq = "ac=crfav&i=" + param + sdParams
 
             Case reqType.PLAYFAV
-                srvReq = (("ac=pf&i=" + param + sdParams))
+                srvReq = "ac=pf&i=" + param + sdParams
 
             Case reqType.CHANSTART
-                srvReq = (("ac=csel&i=" + param + sdParams))
+                srvReq = "ac=csel&i=" + param + sdParams
 
             Case reqType.CHANVIEW
-                srvReq = (("ac=cv&i=" + param + sdParams))
+                srvReq = "ac=cv&i=" + param + sdParams
 
             Case reqType.CHANSTOP
-                srvReq = (("ac=cs&i=" + param + sdParams))
+                srvReq = "ac=cs&i=" + param + sdParams
 
             Case reqType.CHECKNORRARIAP
-                srvReq = ("ac=sys&c=cpv" + sdParams)
+                srvReq = "ac=sys&c=cpv" + sdParams
             Case reqType.SPREAD
-                srvReq = (("ac=sp&c=" + param + sdParams))
+                srvReq = "ac=sp&c=" + param + sdParams
 
         End Select
 
@@ -940,7 +940,7 @@ Module Globals
         If (m_nConnState = connStates.ONLINE) Then
             Dim request As WebRequest = Nothing
             Try
-                request = WebRequest.Create(New Uri((m_strServerDoURL + srvReq)))
+                request = WebRequest.Create(New Uri(m_strServerDoURL + srvReq))
                 request.Timeout = 30000
                 request.Method = "GET"
 
@@ -1015,13 +1015,13 @@ Module Globals
                         If (Not (CDbl(m_strVer(0)) = -1)) And (Not (CDbl(m_strNewVer(0)) = -1)) Then
                             Dim n As Integer
                             For n = 0 To 1
-                                If ((System.Convert.ToInt32(m_strVer(n)) < Convert.ToInt32(m_strNewVer(n)))) Then
+                                If System.Convert.ToInt32(m_strVer(n)) < Convert.ToInt32(m_strNewVer(n)) Then
                                     'Bajamos a un archivo theNorrariap.upd la versión nueva a instalar
                                     If dlfile(m_strTheNorrariaNewVersionExeURL, m_strTheNorrariaUpdateFile) = False Then
                                         Exit For
                                     End If
                                     Exit For
-                                ElseIf ((System.Convert.ToInt32(m_strVer(n)) > Convert.ToInt32(m_strNewVer(n)))) Then
+                                ElseIf System.Convert.ToInt32(m_strVer(n)) > Convert.ToInt32(m_strNewVer(n)) Then
                                     Exit For
                                 End If
                             Next

@@ -646,7 +646,7 @@ Partial Public Class Norraria
 
     Private Sub cleanVolatile()
         Dim dirs() As String
-        dirs = Directory.GetDirectories((Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Volatile"))
+        dirs = Directory.GetDirectories(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Volatile")
         Dim i As Integer = 0
         Dim strtDate As Date = Date.Now.Date
         For i = 0 To dirs.Length - 1 Step 1
@@ -758,7 +758,7 @@ Partial Public Class Norraria
                 pnlMenu.BringToFront()
             ElseIf Me.pnlDummyBar.Visible Then
                 pnlDummyBar.BringToFront()
-            ElseIf ((Me.pnlFavs.Visible)) Then
+            ElseIf Me.pnlFavs.Visible Then
                 Me.pnlFavs.BringToFront()
             Else
                 openSysMenu()
