@@ -581,7 +581,7 @@ Partial Public Class Norraria
         selMenuItem = 4
         placeSelection()
         ' Full screen is entered only while the stream is playing.
-        If CurrentAxWMP.playState = 3 Then
+        If CurrentAxWMP.playState = WMPLib.WMPPlayState.wmppsPlaying Then
             CurrentAxWMP.fullScreen = True
         End If
         closeMenu()

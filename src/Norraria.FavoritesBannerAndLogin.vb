@@ -77,13 +77,13 @@ Partial Public Class Norraria
                             Case "tbFav" & cont
                                 favCTRL.Visible = True
                                 strFav = m_aFavList.Item(favStart + cont)
-                                favCTRL.Text = strFav(1)
+                                favCTRL.Text = strFav(chanField.NAME)
                                 favCTRL.BringToFront()
                         End Select
                     Next
 
                     strFav = m_aFavList.Item(favStart + cont)
-                    favButtonsTB(cont).Text = strFav(1)
+                    favButtonsTB(cont).Text = strFav(chanField.NAME)
                     favButtonsTB(cont).Visible = True
                     favButtonsTB(cont).BringToFront()
 
@@ -155,12 +155,12 @@ Partial Public Class Norraria
     End Sub
 
     'tune to Favorite channel
-    Private Sub playFav(ByVal cc As Integer)
+    Private Sub playFav(ByVal favIndex As Integer)
         m_aChannels = copyCol(m_aFavList)
         m_strLastCategoryIndicator = "FAV"
-        Dim strID As String = GetChannelinfo(cc, chanField.ID, Globals.m_aChannels)
+        Dim strID As String = GetChannelinfo(favIndex, chanField.ID, Globals.m_aChannels)
         aServerRequest(reqType.PLAYFAV, strID)
-        CurrentChannel = cc
+        CurrentChannel = favIndex
         Launch_Channel(strID, True)
         closeFavs()
         setMiniIcon()

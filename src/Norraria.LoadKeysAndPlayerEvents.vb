@@ -489,8 +489,8 @@ Partial Public Class Norraria
     Private Sub setImages()
         starterform.Loading2.Text = "Loading images..."
         Application.DoEvents()
-        ' Button images share indices across panels: 2 and 3 serve both the channel and favourite
-        ' arrows, and 4 both info buttons.
+        ' Button images are shared across panels: LEFT and RIGHT serve both the channel and
+        ' favourite arrows, and INFO both info buttons.
         PBVolumeUp.Image = ilButtons.Images(buttonsImage.VOLUP)
         PBVolumeDown.Image = ilButtons.Images(buttonsImage.VOLDOWN)
         PBDummyInfo.Image = ilButtons.Images(buttonsImage.INFO)
@@ -739,7 +739,7 @@ Partial Public Class Norraria
         ' This block swaps players. It runs when the background player (OtherAxWMP) reports state
         ' 3 (wmppsPlaying) and no swap has been recorded. The old current player stops only once
         ' the new one is playing, so the screen never goes blank during a channel change.
-        If (e.newState = 3 Or sender.playState = WMPLib.WMPPlayState.wmppsPlaying) And Not wmpSwitchDone And OtherAxWMP.Name = sender.Name Then
+        If (e.newState = WMPLib.WMPPlayState.wmppsPlaying Or sender.playState = WMPLib.WMPPlayState.wmppsPlaying) And Not wmpSwitchDone And OtherAxWMP.Name = sender.Name Then
             bgBufferDone = False
             tmrFramerate.Enabled = True
             CurrentAxWMP.Ctlcontrols.stop()
@@ -780,7 +780,7 @@ Partial Public Class Norraria
 
         ' State 6 is wmppsBuffering. Seeing it on the background player is enough to mark its
         ' buffering as done.
-        If e.newState = 6 And sender.Name = OtherAxWMP.Name And Not bgBufferDone Then
+        If e.newState = WMPLib.WMPPlayState.wmppsBuffering And sender.Name = OtherAxWMP.Name And Not bgBufferDone Then
             bgBufferDone = True
         End If
     End Sub

@@ -232,7 +232,7 @@ Partial Public Class Norraria
     Private Sub tmrFramerate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrFramerate.Tick
 
         Try
-            If Me.CurrentAxWMP.playState = 3 Then
+            If Me.CurrentAxWMP.playState = WMPPlayState.wmppsPlaying Then
                 Me.waitingCounter = 0
 
                 Dim actualFramerate As Integer
@@ -314,7 +314,7 @@ Partial Public Class Norraria
     End Sub
     Private Sub tmrStats_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStats.Tick
         Try
-            If Me.CurrentAxWMP.playState = 3 Then
+            If Me.CurrentAxWMP.playState = WMPPlayState.wmppsPlaying Then
                 Me.statsThread = New Thread(AddressOf t_statRequest)
                 Me.statsThread.IsBackground = True
                 Me.statsThread.Start()
