@@ -759,10 +759,6 @@ Partial Public Class Norraria
 
     Public Sub setIndex(ByVal list As Collection)
 
-        Dim pid As String = presentChannel(chanField.ID)
-        Dim i As Integer = 1
-        Dim found As Boolean = False
-
         ' If the present channel is not in the new list, the first entry is started in the
         ' background.
         Me.CurrentChannel = GetChannelIndex(presentChannel(chanField.ID), list)

@@ -33,7 +33,6 @@ Partial Public Class Norraria
 
     'open Favs menu
     Private Sub openFavs()
-        Dim screenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
         If Not pnlBanner.Visible And Not pnlLoginRegister.Visible Then
             pnlListSelection.Visible = False
             pnlFavs.Visible = True
@@ -283,7 +282,6 @@ Partial Public Class Norraria
                                                       MessageBoxDefaultButton.Button2)
 
         If result = DialogResult.Yes Then
-            Dim strNumber As String = ""
             If isCellAvailable() Then
                 Try
                 Catch ex As Exception
@@ -388,7 +386,6 @@ Partial Public Class Norraria
     Private Sub bRRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bRRegister.Click
 
 
-        Dim myPass As String = Globals.getMd5Hash(tbRPass.Text)
 
 
         If properLogin("reg") Then

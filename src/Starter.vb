@@ -9,7 +9,6 @@ Partial Public Class Starter
     End Sub
 
     Private Sub Starter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim deviceScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
         Dim deviceScreenWidth As Integer = screen.primaryscreen.bounds.width
 
         If m_bShowByeBye = True Then
@@ -57,8 +56,7 @@ Partial Public Class Starter
         Dim x As Integer = (Me.Bounds.Width - wid) / 2
         ' With all three labels 18 pixels high this is (form height - 18 - hei) / 2.
         Dim y As Integer = (Me.Bounds.Height - Loading.Height - Loading2.Height + lblVersion.Height - hei) / 2
-        Dim rec As New Rectangle(x,y,wid,hei)
-        Return rec
+        Return New Rectangle(x, y, wid, hei)
     End Function
         
     ''' <summary>
