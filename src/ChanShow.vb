@@ -10,7 +10,7 @@ Public Class ChanShow
     ''' <summary>
     ''' Panel currently painted as selected; 0 when none is.
     ''' </summary>
-    Public seleIndex As Integer = 0 '--> Previous selection index
+    Public selectedIndex As Integer = 0 '--> Previous selection index
     Public resPanels As New Collection '--> Collection of panels to be used in display results.
     Public currPage As Integer = 1 '--> Page in display
     Public maxPages As Integer  '--> maximum pages
@@ -133,12 +133,12 @@ Public Class ChanShow
                     Case 0 'channel list
                         ' The first Enter on a panel selects it; a second Enter on the already
                         ' selected panel plays it.
-                        If seleIndex = chanIndex Then
+                        If selectedIndex = chanIndex Then
                             Dim play As New PictureBox
                             ' playPressed reads the panel number from the last character of the
                             ' sender's name. A new PictureBox named after the index is therefore
                             ' enough to drive it.
-                            play.Name = "pb" & seleIndex
+                            play.Name = "pb" & selectedIndex
                             playPressed(play, Nothing)
                         Else
                             highlightSelection(1)
@@ -650,8 +650,8 @@ Public Class ChanShow
             Dim index As Integer
 
             'Get index
-            If seleIndex > 0 Then
-                index = seleIndex
+            If selectedIndex > 0 Then
+                index = selectedIndex
             Else
                 index = chanIndex
             End If
@@ -776,29 +776,29 @@ Public Class ChanShow
         'highlights current selection and assures only one seleccion in place.
         Select Case mode
             Case 0
-                ' seleIndex 0 means no panel is selected.
-                If seleIndex > 0 Then
-                    Dim p As Panel = resPanels(seleIndex)
+                ' selectedIndex 0 means no panel is selected.
+                If selectedIndex > 0 Then
+                    Dim p As Panel = resPanels(selectedIndex)
                     highlightresult(p, 3)
-                    seleIndex = 0
+                    selectedIndex = 0
                 End If
             Case 1
                 'Switch off any other selection
                 Dim p As Panel
-                If seleIndex > 0 Then
-                    p = resPanels(seleIndex)
+                If selectedIndex > 0 Then
+                    p = resPanels(selectedIndex)
                     highlightresult(p, 3)
-                    seleIndex = 0
+                    selectedIndex = 0
                 End If
 
                 'switch on selected
                 If chanIndex > 0 Then
                     p = resPanels(chanIndex)
                     highlightresult(p, 2)
-                    ' Colours and guide lines both follow the selection. seleIndex records it so
+                    ' Colours and guide lines both follow the selection. selectedIndex records it so
                     ' the next call can undo it, which keeps at most one panel selected.
                     highlightresult(p, 1)
-                    seleIndex = chanIndex
+                    selectedIndex = chanIndex
                 End If
         End Select
     End Sub
@@ -1207,10 +1207,10 @@ Public Class ChanShow
         filtered = False
         unSelect()
         'Switch off any other selection
-        If seleIndex > 0 Then
-            pick = resPanels(seleIndex)
+        If selectedIndex > 0 Then
+            pick = resPanels(selectedIndex)
             highlightresult(pick, 3)
-            seleIndex = 0
+            selectedIndex = 0
         End If
 
         'Cleanup label for trailing dots
@@ -1319,8 +1319,8 @@ Public Class ChanShow
         Dim newImage As Image
 
         'Get index
-        If seleIndex > 0 Then
-            index = seleIndex
+        If selectedIndex > 0 Then
+            index = selectedIndex
             ' A selected panel has the highlighted colours, so its marker gets the matching icon
             ' variant.
             newImage = Norraria.ilIconsRect.Images(4)
@@ -1372,7 +1372,7 @@ Public Class ChanShow
                 ResTitle.Text = "FILTER ON: Favorites (" & m_aChannels.Count & ")"
                 currPage = 1
                 chanIndex = 1
-                seleIndex = 0
+                selectedIndex = 0
                 filterChannels()
                 setPanelData()
             End If
@@ -1388,8 +1388,8 @@ Public Class ChanShow
 
         'Get correct selected channel index.
         Dim index As Integer
-        If seleIndex > 0 Then
-            index = seleIndex
+        If selectedIndex > 0 Then
+            index = selectedIndex
         Else
             index = chanIndex
         End If
