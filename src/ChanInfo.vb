@@ -421,13 +421,10 @@ Public Class ChanInfo
             ' IsBusy leaves it ticking.
             If Not Browser.IsBusy Then
                 LaunchWebTimer2.Enabled = False
-                ' Only ONLINE loads the comment page; SERVERDOWN and every other value show the
-                ' same offline page.
+                ' Only ONLINE loads the comment page; every other value shows the offline page.
                 Select Case m_nConnState
                     Case connStates.ONLINE
                         Browser.Navigate(New Uri("http://comments.example/do.php?ac=cmt&page=0&cid=" & Channel(chanField.ID) & "&sid=" & m_strSid))
-                    Case connStates.SERVERDOWN
-                        Browser.DocumentText = m_strNoConnection
                     Case Else
                         Browser.DocumentText = m_strNoConnection
 
